@@ -1,0 +1,6 @@
+Partial Class DSPurchaseOrder
+    Partial Class ProductsDataTable
+
+    End Class
+
+End Class
