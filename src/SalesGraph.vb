@@ -114,6 +114,15 @@ Public Class SalesGraph
     End Sub
 
 
+    Private Sub chart1_MouseDown(sender As Object, e As MouseEventArgs)
+        If e.Button = MouseButtons.Left AndAlso chart1.ChartAreas("Default").Area3DStyle.Enable3D Then 'remember where the drag starts
+            mouseDownPoint = e.Location
+            origRotation = chart1.ChartAreas(0).Area3DStyle.Rotation
+            origInclination = chart1.ChartAreas(0).Area3DStyle.Inclination
+            chart1.Cursor = Cursors.SizeAll
+        End If
+    End Sub
+
     Private Sub chart1_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles chart1.MouseMove
         If chart1.ChartAreas("Default").Area3DStyle.Enable3D Then 'move rotation angle degress
             If Not mouseDownPoint.IsEmpty Then 'move if left button is down

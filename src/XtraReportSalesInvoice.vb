@@ -1,0 +1,3 @@
+Public Class XtraReportSalesInvoice
+
+End Class

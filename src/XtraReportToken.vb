@@ -1,0 +1,3 @@
+Public Class XtraReportToken
+
+End Class
