@@ -102,3 +102,21 @@ Public Class Dialogs
         Tick.Dispose()
     End Sub
 End Class
+
+''' <summary>The program's main window, opened on the current database as the program opens it.</summary>
+Public Module MainWindow
+    ''' <summary>Closes what is open, then shows a new default instance of MDIMain (its Load runs).</summary>
+    Public Function OpenMain() As MDIMain
+        CloseForms()
+        Global.Melderex.My.MyProject.Forms.MDIMain = Nothing
+        Dim main = Global.Melderex.My.MyProject.Forms.MDIMain
+        main.Show()
+        Pump(200)
+        Return main
+    End Function
+
+    ''' <summary>The newest open tab of the given form type.</summary>
+    Public Function Child(Of T As Form)(main As MDIMain) As T
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+End Module
