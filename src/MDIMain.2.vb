@@ -423,4 +423,63 @@ Partial Public Class MDIMain
         objForm.Title = "View Transactions"
         AddFormToTabbedView(objForm, objForm.Title)
     End Sub
+
+    Private Sub BarButtonItem1_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
+        Dim objFrm As New PatientHistory
+        objFrm.Mode = "History"
+        AddFormToTabbedView(objFrm, objFrm.Text)
+    End Sub
+
+    Private Sub BarButtonItem2_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem2.ItemClick
+        Dim objFrm As New PatientHistory
+        ' Load renames the form to "Doctor Home Page" in this mode, so the tab gets that caption.
+        objFrm.Mode = "homepage"
+        AddFormToTabbedView(objFrm, "Doctor Home Page")
+    End Sub
+
+    Private Sub BarButtonItem3_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
+        ShowTokensTab()
+    End Sub
+
+    Private Sub BarButtonItem4_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem4.ItemClick
+        Dim objfrm As New JellyEntityFormSimple
+        Dim jecList As New List(Of JellyEntityClass)
+        objfrm.Title = "Patients"
+        objfrm.DBTableName = "Patients"
+        objfrm.DBKeyColumnName = "MRN"
+
+        jecList.Add(New JellyEntityClass("Default", "MRN", "MRN", JellyEntityClass.JellyValidationRules.IsNumeric, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, "MaxID", False))
+        jecList.Add(New JellyEntityClass("Default", "Name", "Name", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "CNIC", "CNIC", JellyEntityClass.JellyValidationRules.OptionalValue, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "Phone", "Phone", JellyEntityClass.JellyValidationRules.OptionalValue, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "Age", "Age", JellyEntityClass.JellyValidationRules.IsNumericGreatherThanZero, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.Spin, 0, False))
+        jecList.Add(New JellyEntityClass("Default", "AgeUnit", "Age Unit", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, "Years", False))
+        jecList.Add(New JellyEntityClass("Default", "Sex", "Sex", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, "Male", False))
+        jecList.Add(New JellyEntityClass("Default", "IsActive", "Active", JellyEntityClass.JellyValidationRules.OptionalValue, JellyEntityClass.JellyFieldVisibility.Hide, JellyEntityClass.JellyControlTypes.CheckBox, True, False))
+
+        objfrm.EntityList = jecList
+        AddFormToTabbedView(objfrm, objfrm.Title)
+    End Sub
+
+    Private Sub BarButtonItem5_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
+        Dim objfrm As New JellyEntityFormSimple
+        Dim jecList As New List(Of JellyEntityClass)
+        objfrm.Title = "Hospital Info"
+        objfrm.DBTableName = "HospitalInfo"
+        ' HospitalInfo holds one row, edited in place: New and Delete are off for it.
+        objfrm.DBKeyColumnName = "ID"
+
+        jecList.Add(New JellyEntityClass("Default", "ID", "ID", JellyEntityClass.JellyValidationRules.IsNumeric, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, "MaxID", False))
+        jecList.Add(New JellyEntityClass("Default", "Name", "Name", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "Address", "Address", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "Phone", "Phone", JellyEntityClass.JellyValidationRules.NotEmpty, JellyEntityClass.JellyFieldVisibility.Show, JellyEntityClass.JellyControlTypes.TextBox, String.Empty, False))
+        jecList.Add(New JellyEntityClass("Default", "IsActive", "Active", JellyEntityClass.JellyValidationRules.OptionalValue, JellyEntityClass.JellyFieldVisibility.Hide, JellyEntityClass.JellyControlTypes.CheckBox, True, False))
+
+        objfrm.EntityList = jecList
+        AddFormToTabbedView(objfrm, objfrm.Title)
+    End Sub
+
+    Private Sub BarButtonItem6_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
+        Designations.ShowDialog()
+    End Sub
 End Class

@@ -324,6 +324,15 @@ Partial Public Class MDIMain
 
 
     Private Sub btnLogout_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnLogout.ItemClick
+        If Login.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            Environment.Exit(0)
+        End If
+        ' The previous user may have been a SalesMan, so the rights are applied from scratch.
+        RibbonPageReports.Visible = True
+        RibbonPageGroupBackupDatabase.Visible = True
+        RibbonPageGroupSettings.Visible = True
+        ApplySecurityRights()
+        LinkLabelWelcome.Text = "Welcome, " & LoginedName & "[" & LoginedRole & "]"
     End Sub
 
     Private Sub iExit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles iExit.ItemClick
@@ -345,7 +354,7 @@ Partial Public Class MDIMain
     End Sub
 
     Private Sub BarButtonItem12_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem12.ItemClick
-        AddFormToTabbedView(SalesDashboard, SalesDashboard.Text)
+        AddFormToTabbedView(SalesGraph, SalesGraph.Text)
     End Sub
 
     Private Sub BarButtonItem27_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem27.ItemClick
