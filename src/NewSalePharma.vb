@@ -1,5 +1,5 @@
 Imports DevExpress.XtraReports.UI
-Imports JellyEntityFormSimple
+Imports Melderex.JellyEntityFormSimple
 Public Class NewSalePharma
 
     Dim rdr As SqlServerCe.SqlCeDataReader
