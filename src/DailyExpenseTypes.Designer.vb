@@ -16,7 +16,6 @@ Partial Class DailyExpenseTypes
         'DailyExpenseTypes
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.ClientSize = New System.Drawing.Size(211, 220)
         Me.Name = "DailyExpenseTypes"
         Me.Text = "Daily Expense Types"
         Me.ResumeLayout(False)

@@ -16,7 +16,6 @@ Partial Class MonthlyExpenseTypes
         'MonthlyExpenseTypes
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.ClientSize = New System.Drawing.Size(211, 220)
         Me.Name = "MonthlyExpenseTypes"
         Me.Text = "Monthly Expense Types"
         Me.ResumeLayout(False)

@@ -520,12 +520,14 @@ Namespace DevExpress.XtraReports.UI
                 p.Item1.DrawBand(g, p.Item2.X, p.Item2.Y, p.Item3)
             Next
         End Sub
-        ''' <summary>The page on white at 100 dots per inch, so that a pixel is a report unit (libgdiplus mishandles PageScale).</summary>
-        Friend Function Render() As Bitmap
-            Dim bmp = Blank(CInt(Size.Width), CInt(Size.Height))
+        ''' <summary>The page on white at 100 (times scale) dots per inch, so that a pixel is a report unit (libgdiplus mishandles PageScale).</summary>
+        Friend Function Render(Optional scale As Integer = 1) As Bitmap
+            Dim bmp = Blank(CInt(Size.Width) * scale, CInt(Size.Height) * scale)
+            bmp.SetResolution(100 * scale, 100 * scale)
             Using g = Graphics.FromImage(bmp)
                 g.Clear(Color.White)
                 g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+                g.ScaleTransform(scale, scale)
                 Draw(g)
             End Using
             Return bmp
@@ -719,7 +721,12 @@ Namespace DevExpress.XtraReports.UI
                                           If e.PrintAction <> PrintAction.PrintToPreview Then PrintingSystem.OnStartPrint(pd)
                                       End Sub
             AddHandler pd.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                         If index < _pages.Count Then _pages(index).Draw(e.Graphics)
+                                         ' libgdiplus misplaces text drawn straight onto a printer's Graphics, so each page goes as a 300 dpi picture.
+                                         If index < _pages.Count Then
+                                             Using bmp = _pages(index).Render(3)
+                                                 e.Graphics.DrawImage(bmp, 0, 0, _pages(index).Size.Width, _pages(index).Size.Height)
+                                             End Using
+                                         End If
                                          index += 1
                                          e.HasMorePages = index < _pages.Count
                                      End Sub
