@@ -15,8 +15,6 @@ Partial Class Categories
         '
         'Categories
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.ClientSize = New System.Drawing.Size(211, 220)
         Me.Name = "Categories"
         Me.Text = "Categories"
         Me.ResumeLayout(False)

@@ -345,7 +345,14 @@ Public Class EmployeeManager
             Dim Salary As Double = objdb.ExecuteScalar("Select Salary From EmployeeManager Where Name='" + Replace(CStr(ListEmployees.SelectedItem), "'", "''") + "'")
             Dim Allowance As Double = objdb.ExecuteScalar("Select Allowances From EmployeeManager Where Name='" + Replace(CStr(ListEmployees.SelectedItem), "'", "''") + "'")
 
-            objdb.ExecuteNonQuery(GetCommand_MonthlyExpenses_Insert(dtpMonth.Value.Month, dtpMonth.Value.Year, 0, 0, 0, 0, 0, Salary, Allowance, Now), True)
+            ' MonthlyExpenses holds one (Month, Year, ExpenseDate, Expense, Amount) row per expense, the shape
+            ' Expense Manager writes and the reports read; the builder's older 10-column shape is not used.
+            objdb.AddParameter("@Month", dtpMonth.Value.Month)
+            objdb.AddParameter("@Year", dtpMonth.Value.Year)
+            objdb.AddParameter("@Date", CStandardDate(dtpMonth.Value))
+            objdb.AddParameter("@Amount", Salary + Allowance)
+            objdb.ExecuteNonQuery("Insert Into MonthlyExpenses Values(@Month, @Year, @Date, 'Monthly Salaries', @Amount)")
+            objdb.ClearParameters()
 
 
             Dim Total As Double = Salary + Allowance

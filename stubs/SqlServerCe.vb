@@ -42,6 +42,9 @@ Namespace System.Data.SqlServerCe
         Friend Inner As SqliteConnection
         ' SET DATEFIRST lasts for the session, as in SQL Server (7 = Sunday is day 1).
         Friend DateFirst As Integer = 7
+        ' Readers still open; Close closes them, as ADO.NET does, so SQLite can fold its WAL
+        ' back into the file (a copy of the file then holds every write).
+        Friend ReadOnly OpenReaders As New List(Of SqlCeDataReader)
         Public Property ConnectionString As String = ""
 
         Shared Sub New()
@@ -94,6 +97,9 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Close()
             If Inner Is Nothing Then Return
+            For Each r In OpenReaders.ToList()
+                r.Close()
+            Next
             Inner.Dispose()
             Inner = Nothing
         End Sub
@@ -263,6 +269,7 @@ Namespace System.Data.SqlServerCe
 
         Friend Sub New(cmd As SqliteCommand, rdr As SqliteDataReader, hints As Dictionary(Of String, Type), conn As SqlCeConnection)
             mCmd = cmd : mRdr = rdr : mHints = hints : mConn = conn
+            conn.OpenReaders.Add(Me)
         End Sub
 
         Public Function Read() As Boolean
@@ -357,6 +364,7 @@ Namespace System.Data.SqlServerCe
             If mRdr.IsClosed Then Return
             mRdr.Close()
             mCmd.Dispose()
+            mConn.OpenReaders.Remove(Me)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
