@@ -88,9 +88,11 @@ Public Class DBConn
     Public Function ExecuteNonQuery(ByVal Command_Sql As System.Data.SqlClient.SqlCommand, Optional ByVal ClearParameters As Boolean = True) As Integer
         Dim Command As New SqlCeCommand
         Command.CommandType = CommandType.Text
-        ' Only the SQL text is copied, so the statement must not rely on parameters held by
-        ' Command_Sql.
         Command.CommandText = Command_Sql.CommandText
+        ' The builders' parameters (@MRN, @Document) go along with the text.
+        For Each P As System.Data.SqlClient.SqlParameter In Command_Sql.Parameters
+            Command.Parameters.AddWithValue(P.ParameterName, P.Value)
+        Next
         Command.Connection = Conn
         Command.CommandTimeout = 0
         If TransStarted Then Command.Transaction = Trans

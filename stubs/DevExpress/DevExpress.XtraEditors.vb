@@ -412,7 +412,13 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            If DropDownStyle <> ComboBoxStyle.DropDownList Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ' Mono raises no TextChanged when an item of a DropDownList is picked.
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            If DropDownStyle = ComboBoxStyle.DropDownList Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
@@ -465,6 +471,14 @@ Namespace DevExpress.XtraEditors
                         For i = 0 To table.Rows.Count - 1
                             If table.Rows(i)(ValueMember).ToString() = value.ToString() Then index = i : Exit For
                         Next
+                    End If
+                    If index >= Items.Count Then
+                        ' Mono fills the list only when DataSource is set where a BindingContext is at hand, so an
+                        ' editor bound before it was placed (e.g. on a hidden tab page) is bound again here.
+                        DataSource = Nothing
+                        DisplayMember = _properties.DisplayMember
+                        ValueMember = _properties.ValueMember
+                        DataSource = table
                     End If
                     SelectedIndex = index
                 End If
@@ -593,6 +607,13 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ' Mono leaves a single typed digit that replaced the selection out of Value (UserEdit stays False);
+        ' parse the text before the owner validates.
+        Protected Overrides Sub OnValidating(e As CancelEventArgs)
+            ValidateEditText()
+            MyBase.OnValidating(e)
         End Sub
     End Class
 
