@@ -456,9 +456,12 @@ Public Class PurchaseBill
         Next
         If found = False Then
 
-            dgvPurchase.Rows.Add(Me.txtBarcode.Text, txtProductCode.Text, cmbProducts.Text, _
+            ' Filled before it is added: Mono's Rows.Add(values) raises RowsAdded before it sets the values.
+            Dim NewRow As New DataGridViewRow
+            NewRow.CreateCells(dgvPurchase, Me.txtBarcode.Text, txtProductCode.Text, cmbProducts.Text, _
                                       txtQuantity.Text, txtPurchasePrice.Text, txtSalePrice.Text, _
                                       txtProfit.Text, dblLineTotal, txtBatchNo.Text, strExpiryDate)
+            dgvPurchase.Rows.Add(NewRow)
         End If
 
         txtProductCode.Text = String.Empty
@@ -799,12 +802,17 @@ Public Class PurchaseBill
         Next
         Return True
     End Function
+    Private bCellValueChanging As Boolean = False
     ''' <summary>
     ''' Recomputes a row after any cell edit: line total = purchase price × integer quantity. For
     ''' example, 12.50 × 4 gives 50, and the profit % is refreshed. Any conversion error is
     ''' swallowed, so the row keeps its previous line total and profit.
     ''' </summary>
     Private Sub dgvPurchase_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPurchase.CellValueChanged
+        ' Mono raises CellValueChanged even when a cell is set to the value it holds, so the cells set
+        ' below would call this handler again without end.
+        If bCellValueChanging Then Exit Sub
+        bCellValueChanging = True
         Dim LineTotal As Double
         Dim CurrentQuantity As Integer
         Dim PurchasePrice As Object
@@ -828,7 +836,7 @@ Public Class PurchaseBill
             UpdateTotals()
         Catch ex As Exception
         End Try
-
+        bCellValueChanging = False
 
     End Sub
     Private Sub txtBarcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBarcode.TextChanged

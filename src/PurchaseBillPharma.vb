@@ -538,7 +538,10 @@ Public Class PurchaseBillPharma
         Next
 
         If Not found Then
-            dgvPurchase.Rows.Add(txtProductCode.Text, cmbProducts.Text, txtPackQuantity.Text, cmbType.SelectedItem, txtQuantity.Text, txtFixedDiscount.Text, txtExtraDiscount.Text, txtRetailPrice.Text, txtTradePrice.Text, LineTotal, txtBatchNo.Text, ExpiryDate)
+            ' Filled before it is added: Mono's Rows.Add(values) raises RowsAdded before it sets the values.
+            Dim NewRow As New DataGridViewRow
+            NewRow.CreateCells(dgvPurchase, txtProductCode.Text, cmbProducts.Text, txtPackQuantity.Text, cmbType.SelectedItem, txtQuantity.Text, txtFixedDiscount.Text, txtExtraDiscount.Text, txtRetailPrice.Text, txtTradePrice.Text, LineTotal, txtBatchNo.Text, ExpiryDate)
+            dgvPurchase.Rows.Add(NewRow)
         End If
 
 

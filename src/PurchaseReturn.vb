@@ -711,7 +711,12 @@ Public Class PurchaseReturn
             End If
         Next
         ' SrNo is filled by the RowsAdded handler.
-        If Not bAdded Then dgvPR.Rows.Add("", txtBarcode.Text, txtProductCode.Text, cmbProducts.SelectedItem, txtPackQuantity.Text, cmbType.SelectedItem, txtReturnPrice.Text, txtQuantity.Text, LineTotal, IIf(cmbBatchNo.Enabled, cmbBatchNo.SelectedItem, ""))
+        ' Filled before it is added: Mono's Rows.Add(values) raises RowsAdded before it sets the values.
+        If Not bAdded Then
+            Dim NewRow As New DataGridViewRow
+            NewRow.CreateCells(dgvPR, "", txtBarcode.Text, txtProductCode.Text, cmbProducts.SelectedItem, txtPackQuantity.Text, cmbType.SelectedItem, txtReturnPrice.Text, txtQuantity.Text, LineTotal, IIf(cmbBatchNo.Enabled, cmbBatchNo.SelectedItem, ""))
+            dgvPR.Rows.Add(NewRow)
+        End If
         ' Editing an existing row's cells does not raise RowsAdded, so totals must be recomputed
         ' here.
         If bAdded Then UpdateTotals()
