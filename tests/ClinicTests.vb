@@ -57,7 +57,7 @@ Public Class ClinicTests
                            Assert.Equal(500, tokens.VGridControlDetails.Rows("DoctorFee").Properties.Value)
                            Press(tokens, "Save")
                            Press(tokens, "Print Token")
-                           Dim ds = CType(Preview().DataSource, DataSet)
+                           Dim ds = CType(PreviewReport().DataSource, DataSet)
                            Assert.Equal("Shifa Clinic|12 Mall Road|042-1234567", String.Join("|", ds.Tables("HospitalInfo").Rows(0).ItemArray))
                            Dim t = ds.Tables("Tokens").Rows(0)
                            Assert.Equal("1|2|Sana Tariq|29|Female|500|Dr. Hina Khan", String.Join("|", t("TokenNumber"), t("MRN"), t("Patient"), t("Age"), t("Sex"), t("DoctorFee"), t("Doctor")))
@@ -92,7 +92,7 @@ Public Class ClinicTests
                            ph.txtProvincialDiagnosis.Text = "Gastritis"
                            Push(ph.btnAddDiagnosis)
                            Push(ph.SimpleButton1)
-                           Dim ds = CType(Preview().DataSource, DataSet)
+                           Dim ds = CType(PreviewReport().DataSource, DataSet)
                            Assert.Equal("Ali Raza", ds.Tables("Tokens").Rows(0)("Patient"))
                            Assert.Equal("Paracetamol 500mg", ds.Tables("Treatment").Rows(0)("Medicine"))
                            Assert.Equal("Gastritis", ds.Tables("Diagnosis").Rows(0)("ProvincialDiagnosis"))
@@ -144,7 +144,7 @@ Public Class ClinicTests
                            Assert.False(ButtonOf(f, "New").Enabled)
                            Assert.False(ButtonOf(f, "Delete").Enabled)
                            f.GridViewMain.FocusedRowHandle = 0
-                           Raise(f, "GridViewMain_RowClick")
+                           RunHandler(f, "GridViewMain_RowClick")
                            f.VGridControlDetails.Rows("Name").Properties.Value = "Shifa Clinic"
                            f.VGridControlDetails.Rows("Address").Properties.Value = "12 Mall Road"
                            f.VGridControlDetails.Rows("Phone").Properties.Value = "042-1234567"
@@ -363,7 +363,7 @@ Public Class ClinicTests
             Seed(db)
             Ui.Run(Sub()
                        Dim pick = report
-                       Using New Dialogs(Function(f) PickFile(f, pick))
+                       Using New Dialogs(Function(f) FillFileDialog(f, pick))
                            Dim ph = OpenHistory()
                            Click(ph, ph.GridViewPatients, 0)
                            Push(ph.btnOpen)
@@ -382,7 +382,7 @@ Public Class ClinicTests
                            ph.txtConsentFilePath.Text = ""
                            ph.cmbRelationship.Text = "Brother"
                            Push(ph.btnSaveConsentInfo)
-                           Raise(ph, "LinkLabelConsent_LinkClicked")
+                           RunHandler(ph, "LinkLabelConsent_LinkClicked")
                            CloseForms()
                        End Using
                    End Sub)
@@ -408,7 +408,7 @@ Public Class ClinicTests
         Using db As New TestDb
             Seed(db)
             Ui.Run(Sub()
-                       Using New Dialogs(Function(f) PickFile(f, picture))
+                       Using New Dialogs(Function(f) FillFileDialog(f, picture))
                            Dim ph = OpenHistory()
                            Click(ph, ph.GridViewPatients, 0)
                            Push(ph.btnBrowsePicture)
@@ -504,11 +504,11 @@ Public Class ClinicTests
     ''' <summary>A click on a row of a Patient History grid: the row gets the focus and the form's RowClick handler runs.</summary>
     Private Shared Sub Click(ph As PatientHistory, view As GridView, rowHandle As Integer)
         view.FocusedRowHandle = rowHandle
-        Raise(ph, If(view Is ph.GridViewPatients, "GridViewPatients_RowClick", "GridViewVisitHistory_RowClick"), view)
+        RunHandler(ph, If(view Is ph.GridViewPatients, "GridViewPatients_RowClick", "GridViewVisitHistory_RowClick"), view)
     End Sub
 
     ''' <summary>Runs a form's private grid event handler (the grid stand-in raises it only on a real mouse click).</summary>
-    Private Shared Sub Raise(f As Form, handler As String, Optional sender As Object = Nothing)
+    Private Shared Sub RunHandler(f As Form, handler As String, Optional sender As Object = Nothing)
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {sender, Nothing})
         Pump(50)
     End Sub
@@ -524,20 +524,6 @@ Public Class ClinicTests
         Pump(50)
         NoteToasts()
     End Sub
-
-    ''' <summary>Answers an Open file dialog with this file; True when it was one.</summary>
-    Private Shared Function PickFile(f As Form, path As String) As Boolean
-        If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" OrElse f.Text <> "Open" Then Return False
-        AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-        ButtonOf(f, "Open").PerformClick()
-        Return True
-    End Function
-
-    ''' <summary>The report shown in the open print preview.</summary>
-    Private Shared Function Preview() As DevExpress.XtraReports.UI.XtraReport
-        Dim f = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Text = "Print Preview")
-        Return CType(f.GetType().GetField("_report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
-    End Function
 
     Private Shared Function OpenHistory() As PatientHistory
         Dim main = OpenMain()
@@ -579,15 +565,6 @@ Public Class ClinicTests
         Pump(100)
         NoteToasts()
     End Sub
-
-    Private Shared Function AllControls(root As Control) As IEnumerable(Of Control)
-        Return root.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
-    ''' <summary>The rows of a query, each as its values joined by "|".</summary>
-    Private Shared Function Lines(db As TestDb, sql As String) As String()
-        Return db.Fill(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v)))).ToArray()
-    End Function
 
     ''' <summary>Notes the toasts that have appeared (each closes itself after two seconds).</summary>
     Private Shared Sub NoteToasts()

@@ -1,36 +1,4 @@
-Imports System.Reflection
 Imports System.Windows.Forms
-
-''' <summary>Small steps the master-data and login tests take on the program's forms.</summary>
-Friend Module MasterDataSteps
-    ''' <summary>Types into a find box: sets the text and raises KeyUp, on which the forms search.</summary>
-    Sub TypeInto(box As TextBox, text As String)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.A)})
-    End Sub
-
-    ''' <summary>Runs the steps on a modal form once Dialogs has returned, so boxes they open get answered too.</summary>
-    Function Later(f As Form, steps As Action) As Boolean
-        f.BeginInvoke(steps)
-        Return True
-    End Function
-
-    ''' <summary>Fills Mono's Save/Open file dialog with a path and presses its Save or Open button.</summary>
-    Function FillFileDialog(f As Form, path As String) As Boolean
-        Dim fileName = f.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).FirstOrDefault()
-        Dim accept = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
-        If fileName Is Nothing OrElse accept Is Nothing Then Return False
-        Return Later(f, Sub()
-                            fileName.Text = path
-                            accept.PerformClick()
-                        End Sub)
-    End Function
-
-    ''' <summary>True when a message box (any caption) said exactly this text.</summary>
-    Function Saw(d As Dialogs, text As String) As Boolean
-        Return d.Seen.Any(Function(s) s.EndsWith(": " & text))
-    End Function
-End Module
 
 Public Class MasterDataTests
     Private Const Duplicate As String = "Either code or name already exists. Please choose some other."
@@ -65,7 +33,7 @@ Public Class MasterDataTests
                            Assert.Equal("10x1", f.txtPackQuantity.Text)
                            f.txtSalePricePack.Text = "30"
                            f.Button2.PerformClick()
-                           Assert.True(Saw(d, "Product Updated"), String.Join("|", d.Seen))
+                           Assert.True(Saw(d, "Product Updated") > 0, String.Join("|", d.Seen))
                            CloseForms()
                        End Using
                    End Sub)
@@ -98,7 +66,7 @@ Public Class MasterDataTests
                            f.txtCode.Text = "1"
                            f.btnAdd.PerformClick()
                            Assert.Equal({"Please enter Pack Quantity in proper format, e.g. 10x1", "This barcode already exists for [Panadol]", "Please choose some Company", Duplicate},
-                                        d.Seen.Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToArray())
+                                        Said(d))
                            CloseForms()
                        End Using
                    End Sub)
@@ -123,7 +91,7 @@ Public Class MasterDataTests
                            f.ListProducts.SelectedItem = "Brufen"
                            f.Button1.PerformClick()
                            Assert.Equal({"Panadol", "Soap"}, f.ListProducts.Items.Cast(Of String)().ToArray())
-                           Assert.True(Saw(d, "This Product cannot be deleted as it has active references."))
+                           Assert.True(Saw(d, "This Product cannot be deleted as it has active references.") > 0)
                            ' The general store's screen deletes the row instead of deactivating it.
                            db.Exec("Update Options Set Value='General Store' Where Name='BusinessCategory'")
                            main = OpenMain()
@@ -137,8 +105,7 @@ Public Class MasterDataTests
                            CloseForms()
                        End Using
                    End Sub)
-            Dim t = db.Fill("Select Name, IsActive From ProductsManager Order By Code")
-            Assert.Equal({"Panadol:1", "Brufen:0"}, t.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
+            Assert.Equal({"Panadol:1", "Brufen:0"}, Lines(db, "Select Name, IsActive From ProductsManager Order By Code", ":"))
         End Using
     End Sub
 
@@ -185,7 +152,7 @@ Public Class MasterDataTests
                            p.txtSalePriceLoose.Text = "45"
                            p.Button7.PerformClick()
                            p.btnAdd.PerformClick()
-                           Assert.True(Saw(d, "Product Added"), String.Join("|", d.Seen))
+                           Assert.True(Saw(d, "Product Added") > 0, String.Join("|", d.Seen))
                            CloseForms()
                        End Using
                    End Sub)
@@ -216,12 +183,11 @@ Public Class MasterDataTests
                            Assert.Equal("Pakistan", f.cmbCountry.SelectedItem)
                            f.txtCity.Text = "Multan"
                            f.Button2.PerformClick()
-                           Assert.True(Saw(d, "Customer Updated"), String.Join("|", d.Seen))
+                           Assert.True(Saw(d, "Customer Updated") > 0, String.Join("|", d.Seen))
                            CloseForms()
                        End Using
                    End Sub)
-            Dim t = db.Fill("Select Code, Name, City, Country, Telephone From Customers Order By Code")
-            Assert.Equal({"1 Ali Traders Multan Pakistan ", "2 Bilal Stores   021-555"}, t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)).ToArray())
+            Assert.Equal({"1 Ali Traders Multan Pakistan ", "2 Bilal Stores   021-555"}, Lines(db, "Select Code, Name, City, Country, Telephone From Customers Order By Code", " "))
         End Using
     End Sub
 
@@ -251,12 +217,11 @@ Public Class MasterDataTests
                            TypeInto(f.txtSelectSupplier, "ze")
                            f.txtDeliveryTerms.Text = "FOB"
                            f.Button2.PerformClick()
-                           Assert.True(Saw(d, "Supplier Updated"), String.Join("|", d.Seen))
+                           Assert.True(Saw(d, "Supplier Updated") > 0, String.Join("|", d.Seen))
                            CloseForms()
                        End Using
                    End Sub)
-            Dim t = db.Fill("Select Code, Name, Country, PaymentTerms, DeliveryTerms From Suppliers Order By Code")
-            Assert.Equal({"1 Zeta Distributors China 30 days FOB", "2 Omega Supplies   "}, t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)).ToArray())
+            Assert.Equal({"1 Zeta Distributors China 30 days FOB", "2 Omega Supplies   "}, Lines(db, "Select Code, Name, Country, PaymentTerms, DeliveryTerms From Suppliers Order By Code", " "))
         End Using
     End Sub
 
@@ -294,15 +259,14 @@ Public Class MasterDataTests
                            s.txtName.Text = "Sigma"
                            s.txtCode.Text = "1"
                            s.btnAdd.PerformClick()
-                           Dim said = d.Seen.Select(Function(x) x.Substring(x.IndexOf(": ") + 2)).ToArray()
                            Assert.Equal({"This Customer cannot be deleted as it has active references.", "This Customer cannot be deleted as it has active references.",
                                          "Selected customer would be deleted. Proceed?", "Customer Deleted", Duplicate, "Please enter customer name",
-                                         "This Supplier cannot be deleted as it has active references.", "Selected supplier would be deleted. Proceed?", "Supplier Deleted", Duplicate}, said)
+                                         "This Supplier cannot be deleted as it has active references.", "Selected supplier would be deleted. Proceed?", "Supplier Deleted", Duplicate}, Said(d))
                            CloseForms()
                        End Using
                    End Sub)
-            Assert.Equal("Ali Traders|Bilal Stores", String.Join("|", db.Fill("Select Name From Customers Order By Code").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
-            Assert.Equal("Zeta", String.Join("|", db.Fill("Select Name From Suppliers").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+            Assert.Equal("Ali Traders|Bilal Stores", Rows(db, "Select Name From Customers Order By Code"))
+            Assert.Equal("Zeta", Rows(db, "Select Name From Suppliers"))
         End Using
     End Sub
 
@@ -327,12 +291,11 @@ Public Class MasterDataTests
                            f.ListEmployees.SelectedItem = "Omar Ali"
                            f.Button1.PerformClick()
                            Assert.Equal({"Administrator", "Sara Khan"}, f.ListEmployees.Items.Cast(Of String)().ToArray())
-                           Assert.True(Saw(d, "Please enter password"))
+                           Assert.True(Saw(d, "Please enter password") > 0)
                            CloseForms()
                        End Using
                    End Sub)
-            Dim t = db.Fill("Select EmployeeCode, Name, Login, Password, Role, City From EmployeeManager Order By EmployeeCode")
-            Assert.Equal({"1 Administrator admin admin Admin ", "2 Sara Khan sara s3cret SalesPerson Lahore"}, t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)).ToArray())
+            Assert.Equal({"1 Administrator admin admin Admin ", "2 Sara Khan sara s3cret SalesPerson Lahore"}, Lines(db, "Select EmployeeCode, Name, Login, Password, Role, City From EmployeeManager Order By EmployeeCode", " "))
         End Using
     End Sub
 
@@ -362,7 +325,7 @@ Public Class MasterDataTests
                            f.cmbAccounts.SelectedItem = "BankCash" : f.txtAmount.Text = "30"
                            f.Button6.PerformClick()
                            f.Button7.PerformClick()
-                           Assert.Equal({"Amount Paid to Employee.", "Amount received from Employee.", "Salary Paid."}, d.Seen.Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToArray())
+                           Assert.Equal({"Amount Paid to Employee.", "Amount received from Employee.", "Salary Paid."}, Said(d))
                            ' Expense Manager's rows and the salary share one table, which the monthly expense report reads.
                            main.BarButtonItem47.PerformClick()
                            Dim report = CType(Child(Of DevexGridReport)(main).GridControl1.DataSource, DataTable)
@@ -405,7 +368,7 @@ Public Class MasterDataTests
                            f.ListEmployees.SelectedIndex = -1
                            f.Button7.PerformClick()
                            Assert.Equal({"Please select some account", "Please enter amount", "Amount Paid to Employee.", "Amount received from Employee.", "Please select some employee"},
-                                        d.Seen.Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToArray())
+                                        Said(d))
                            CloseForms()
                        End Using
                    End Sub)
@@ -437,7 +400,7 @@ Public Class MasterDataTests
                            f.chkTutorialShow.Checked = False
                            f.chkAlertsShow.Checked = False
                            f.Button4.PerformClick()
-                           Assert.Equal({"Please enter numeric value for Expiry Days", "Options Updated."}, d.Seen.Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToArray())
+                           Assert.Equal({"Please enter numeric value for Expiry Days", "Options Updated."}, Said(d))
                            main.BarButtonItem10.PerformClick()
                            Assert.IsType(Of ProductsManager)(main.ActiveMdiChild)
                            main.BarButtonItem8.PerformClick()
@@ -464,7 +427,7 @@ Public Class MasterDataTests
             Ui.Run(Sub()
                        Using d As New Dialogs
                            Dim main = OpenMain()
-                           Assert.True(Saw(d, "Low Stock Alert!!!"))
+                           Assert.True(Saw(d, "Low Stock Alert!!!") > 0)
                            Assert.Contains(main.MdiChildren, Function(c) TypeOf c Is HelpTutorial)
                            Assert.Contains(main.MdiChildren, Function(c) TypeOf c Is LowStockReport)
                            Assert.False(main.RibbonPageGroupPrintLabels.Visible)
@@ -514,7 +477,7 @@ Public Class MasterDataTests
             held.Open()
             Assert.Equal("Ali Traders", held.ExecuteScalar("Select Name From Customers Where Code=10"))
             held.Close()
-            Assert.Equal("Old Customer|Ali Traders", String.Join("|", db.Fill("Select Name From Customers Order By Code").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+            Assert.Equal("Old Customer|Ali Traders", Rows(db, "Select Name From Customers Order By Code"))
         End Using
     End Sub
 End Class

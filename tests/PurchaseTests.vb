@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>The purchase jobs (Purchase Bill for both business types, Purchase Register, Purchase Return,
@@ -25,29 +24,6 @@ Public Class PurchaseTests
                 poid, product, total)
     End Sub
 
-    ''' <summary>The rows of a query, columns joined by spaces (dates as the program writes them), rows by "|".</summary>
-    Private Shared Function Rows(db As TestDb, sql As String) As String
-        Return String.Join("|", db.Fill(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) If(TypeOf v Is Date, TestDb.Stamp(CDate(v)), v)))))
-    End Function
-
-    ''' <summary>The texts of the message boxes shown, without their captions.</summary>
-    Private Shared Function Said(d As Dialogs) As String()
-        Return d.Seen.Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).Where(Function(t) t <> "").ToArray()
-    End Function
-
-    ''' <summary>Raises a control's event the way the user's input does (OnKeyUp, OnDoubleClick, OnClick ...).</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>Types into a box and leaves it, as the user does (its LostFocus loads the product).</summary>
-    Private Shared Sub TypeAndLeave(box As Control, text As String, nextBox As Control)
-        box.Focus()
-        box.Text = text
-        nextBox.Focus()
-        Pump()
-    End Sub
-
     ''' <summary>Opens the tab of a register list and double-clicks its first item.</summary>
     Private Shared Sub OpenFirst(lv As ListView)
         Dim page = CType(lv.Parent, TabPage)
@@ -56,34 +32,6 @@ Public Class PurchaseTests
         Raise(lv, "OnDoubleClick", EventArgs.Empty)
         Pump()
     End Sub
-
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    ''' <summary>Answers Mono's save dialog (a form with a file name box and a Save button) with the given file.</summary>
-    Private Shared Function SaveAs(file As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim save = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
-                   If save Is Nothing Then Return False
-                   AllControls(f).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                   save.PerformClick()
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>Answers the Find Item dialog: searches by name, selects the first row and presses Select.</summary>
-    Private Shared Function PickInFindItem(name As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim find = TryCast(f, FindItem)
-                   If find Is Nothing Then Return False
-                   find.txtSearch.Text = name
-                   Raise(find.txtSearch, "OnKeyUp", New KeyEventArgs(Keys.N))
-                   find.lvRecords.Items(0).Selected = True
-                   find.btnSelect.PerformClick()
-                   Return True
-               End Function
-    End Function
 
     <Fact>
     Public Sub PharmacyBillSavesLinesRaisesStockAndBatchAndBooksTheUnpaidPart()
@@ -219,8 +167,7 @@ Public Class PurchaseTests
                            Dim f = Child(Of PurchaseBill)(main)
                            ' Bandage scanned twice: one line of 2 at the last prices (bought 25, sold 50).
                            For i = 1 To 2
-                               f.txtBarcode.Text = "01234567891"
-                               Raise(f.txtBarcode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                               TypeInto(f.txtBarcode, "01234567891", Keys.Enter)
                            Next
                            ' The purchase price changed in the grid: line total and profit follow.
                            f.dgvPurchase.Rows(0).Cells("PurchasePrice").Value = "30"
@@ -290,7 +237,7 @@ Public Class PurchaseTests
             AddBill(db, 4, 2, Date.Now.AddDays(-2), 100, 120)
             db.Exec("Insert Into PurchaseReturn (PRID, ReturnDate, SupplierCode, SupplierInvoiceNo, TotalAmount, AppliedAmount) Values (1, @p0, 1, 'RET-1', 30, 30)", TestDb.Stamp(Date.Now))
             Ui.Run(Sub()
-                       Using d As New Dialogs(SaveAs(file))
+                       Using d As New Dialogs(Function(f) FillFileDialog(f, file))
                            Dim main = OpenMain()
                            main.BarButtonItem32.PerformClick()
                            Dim r = Child(Of PurchaseRegister)(main)
@@ -327,10 +274,6 @@ Public Class PurchaseTests
             IO.File.Delete(file)
         End Try
     End Sub
-
-    Private Shared Function Ids(lv As ListView) As String
-        Return String.Join(" ", lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-    End Function
 
     <Fact>
     Public Sub RegisterOpensABillInTheFormOfTheBusinessType()
@@ -406,8 +349,7 @@ Public Class PurchaseTests
                            main.BarButtonItem31.PerformClick()
                            Dim f = Child(Of PurchaseReturn)(main)
                            ' Panadol scanned: one tablet of batch B1 at its last purchase price; Bandage by code, 2 pieces.
-                           f.txtBarcode.Text = "01234567890"
-                           Raise(f.txtBarcode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                           TypeInto(f.txtBarcode, "01234567890", Keys.Enter)
                            TypeAndLeave(f.txtProductCode, "2", f.txtQuantity)
                            f.txtQuantity.Text = "2"
                            f.btnAdd.PerformClick()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports DevExpress.XtraBars
 
@@ -8,22 +7,6 @@ Imports DevExpress.XtraBars
 Public Class ReportsTests
     Private Shared ReadOnly D1 As New Date(2024, 3, 10, 10, 30, 0)
     Private Shared ReadOnly D2 As New Date(2024, 3, 11, 16, 0, 0)
-
-    ''' <summary>How many message boxes said exactly this.</summary>
-    Private Shared Function Saw(d As Dialogs, text As String) As Integer
-        Return d.Seen.Where(Function(s) s.EndsWith(": " & text)).Count()
-    End Function
-
-    ''' <summary>Answers Mono's file dialog (a form with a Save button) with the given file.</summary>
-    Private Shared Function SaveAs(file As String) As Func(Of Form, Boolean)
-        Return Function(f As Form)
-                   Dim save = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
-                   If save Is Nothing Then Return False
-                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                   save.PerformClick()
-                   Return True
-               End Function
-    End Function
 
     ''' <summary>An .xls file is an OLE2 compound document.</summary>
     Private Shared Function IsXls(file As String) As Boolean
@@ -126,7 +109,7 @@ Public Class ReportsTests
                            Dim r = OpenReport(main, main.BarButtonItem25)
                            r.Button1.PerformClick()
                            Assert.Equal(0, Saw(d, "Export Done!"))
-                           d.Answer = SaveAs(file)
+                           d.Answer = Function(f) FillFileDialog(f, file)
                            r.Button1.PerformClick()
                            Assert.Equal(1, Saw(d, "Export Done!"))
                            Assert.True(IsXls(file))
@@ -153,7 +136,7 @@ Public Class ReportsTests
             AddStock(db)
             Dim file = IO.Path.Combine(db.Folder, "lowstock.xls")
             Ui.Run(Sub()
-                       Using d As New Dialogs(SaveAs(file))
+                       Using d As New Dialogs(Function(f) FillFileDialog(f, file))
                            Dim main = OpenMain()
                            main.BarButtonItem43.PerformClick()
                            Dim low = Child(Of LowStockReport)(main)
@@ -260,7 +243,7 @@ Public Class ReportsTests
                            Assert.All(chart.Series, Sub(s) Assert.Equal(DataVisualization.Charting.SeriesChartType.Line, s.ChartType))
 
                            g.Enable3DToolStripMenuItem.PerformClick()
-                           Dim mouse = Sub(name As String, x As Integer, y As Integer) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(chart, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+                           Dim mouse = Sub(name As String, x As Integer, y As Integer) Raise(chart, name, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
                            mouse("OnMouseDown", 100, 100)
                            mouse("OnMouseMove", 90, 110)
                            mouse("OnMouseUp", 90, 110)
@@ -457,7 +440,7 @@ Public Class ReportsTests
 
                            p.btnPrint.PerformClick()
                            Dim preview = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Text = "Print Preview")
-                           Dim label = CType(preview.GetType().GetField("_report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(preview), BarcodeXtraReport)
+                           Dim label = CType(PreviewReport(), BarcodeXtraReport)
                            Assert.Equal({"Panadol", "Rs. " & (1250).ToString("N0"), "48308693109"}, {label.txtLabel.Text, label.txtPrice.Text, label.BarCodeControl1.Text})
                            preview.Close()
 
@@ -478,8 +461,7 @@ Public Class ReportsTests
                            Dim main = OpenMain()
                            main.BarButtonItemPrintLabels.PerformClick()
                            Dim p = Child(Of PrintBarcodes)(main)
-                           p.cmbProducts.Text = "Brufen"
-                           GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.cmbProducts, {New KeyEventArgs(Keys.Enter)})
+                           TypeInto(p.cmbProducts, "Brufen", Keys.Enter)
                            Assert.Equal(1, Saw(d, "Barcode not found or barcodes generated from this software can only be printed."))
                            Assert.Equal("", p.txtBarcode.Text)
 
