@@ -232,7 +232,10 @@ Public Class NewSalePharma
             rdr = dbCon.ExecuteReader(Query)
 
             While rdr.Read
-                dgvNewSale.Rows.Add(rdr("RowID"), rdr("Barcode"), rdr("ProductCode"), rdr("Name"), rdr("PackQuantity"), rdr("Type"), CDbl(rdr("RetailPrice")).ToString("N2"), rdr("Quantity"), CDbl(rdr("Discount")).ToString("N2"), CDbl(rdr("LineTotal")).ToString("N2"), rdr("BatchNo"))
+                ' The row is filled before it is added: Mono's Rows.Add(values) raises RowsAdded before it sets the values.
+                Dim NewRow As New DataGridViewRow
+                NewRow.CreateCells(dgvNewSale, rdr("RowID"), rdr("Barcode"), rdr("ProductCode"), rdr("Name"), rdr("PackQuantity"), rdr("Type"), CDbl(rdr("RetailPrice")).ToString("N2"), rdr("Quantity"), CDbl(rdr("Discount")).ToString("N2"), CDbl(rdr("LineTotal")).ToString("N2"), rdr("BatchNo"))
+                dgvNewSale.Rows.Add(NewRow)
             End While
             rdr.Close()
 
@@ -308,8 +311,9 @@ Public Class NewSalePharma
         If Not VerifySave() Then
             Exit Sub
         Else
-            SaveSale()
+            ' The invoice is printed from the form, so before SaveSale resets it for the next sale.
             PrintReport(False)
+            SaveSale()
         End If
 
 
@@ -519,7 +523,8 @@ Public Class NewSalePharma
             ' Line total = price × quantity × (1 − discount/100). For example, 120 × 3 at 10% is
             ' 360 − 36 = 324. Any error here is swallowed, leaving the row unchanged.
             Dim LineTotal As Double = (CDbl(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.RetailPrice).Value)) * (CInt(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value)) - (CDbl(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.RetailPrice).Value)) * (CInt(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.Quantity).Value)) * (CDbl(IIf(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.Discount).Value = String.Empty, 0, dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.Discount).Value)) / 100)
-            dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value = LineTotal
+            ' Set only when it differs: Mono raises CellValueChanged even for an equal value, which would recurse here.
+            If Not Object.Equals(dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value, LineTotal) Then dgvNewSale.Rows(e.RowIndex).Cells(GridColumns.LineTotal).Value = LineTotal
             ' In view mode the percentage is taken from the stored rupee discount over the old
             ' subtotal, then UpdateTotals applies it to the new subtotal. For example, 50 on 1000
             ' is 5.00%. Cutting the subtotal to 400 makes the discount 20 and the total 380.
@@ -1004,7 +1009,10 @@ Public Class NewSalePharma
             If Not bRowAlreadyExists Then
                 ' The batch is stored only when the batch list is enabled, that is, for products
                 ' where Expires is true. Otherwise it is left empty.
-                dgvNewSale.Rows.Add("", txtBarcode.Text, txtProductCode.Text, cmbProducts.SelectedItem, txtPackQuantity.Text, cmbType.SelectedItem, txtRetailPrice.Text, txtQuantity.Text, txtDiscount.Text, LineTotal, IIf(cmbBatchNo.Enabled, cmbBatchNo.SelectedItem, ""))
+                ' Filled before it is added, as in PopulateGrid (Mono raises RowsAdded before Rows.Add(values) sets them).
+                Dim NewRow As New DataGridViewRow
+                NewRow.CreateCells(dgvNewSale, "", txtBarcode.Text, txtProductCode.Text, cmbProducts.SelectedItem, txtPackQuantity.Text, cmbType.SelectedItem, txtRetailPrice.Text, txtQuantity.Text, txtDiscount.Text, LineTotal, IIf(cmbBatchNo.Enabled, cmbBatchNo.SelectedItem, ""))
+                dgvNewSale.Rows.Add(NewRow)
             End If
             txtProductCode.Text = String.Empty
             cmbProducts.SelectedItem = String.Empty

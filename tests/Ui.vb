@@ -85,6 +85,9 @@ Public Class Dialogs
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
+            ' A default instance (My.Forms.FindItem) is shown again once it is hidden: it is answered each time.
+            RemoveHandler f.VisibleChanged, AddressOf Forget
+            AddHandler f.VisibleChanged, AddressOf Forget
             Seen.Add(TextOf(f))
             If Answer IsNot Nothing AndAlso Answer(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
@@ -95,6 +98,10 @@ Public Class Dialogs
                 f.Close()
             End If
         Next
+    End Sub
+
+    Private Sub Forget(sender As Object, e As EventArgs)
+        If Not CType(sender, Form).Visible Then Handled.Remove(CType(sender, Form))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -108,7 +115,11 @@ Public Module MainWindow
     ''' <summary>Closes what is open, then shows a new default instance of MDIMain (its Load runs).</summary>
     Public Function OpenMain() As MDIMain
         CloseForms()
-        Global.Melderex.My.MyProject.Forms.MDIMain = Nothing
+        ' Every default instance goes, hidden ones too: a dialog kept from an earlier test (FindItem) holds that test's DBConn.
+        Dim instances = Global.Melderex.My.MyProject.Forms
+        For Each p In instances.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType) AndAlso x.CanWrite)
+            p.SetValue(instances, Nothing)
+        Next
         Dim main = Global.Melderex.My.MyProject.Forms.MDIMain
         main.Show()
         Pump(200)
