@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>The sales jobs (New Sale, Sale Return, the registers, Recovery, Find Item) run through the program's forms.</summary>
@@ -33,53 +32,12 @@ Public Class SalesTests
         Return String.Join("|", ds.Tables(table).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", columns.Select(Function(c) r(c)))))
     End Function
 
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    ''' <summary>Raises a control's event the way the user's input does (OnDoubleClick, OnKeyUp ...).</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>Types a product code and leaves the box, as the user does.</summary>
-    Private Shared Sub TypeCode(f As NewSalePharma, code As String)
-        f.txtProductCode.Focus()
-        f.txtProductCode.Text = code
-        f.txtQuantity.Focus()
-        Pump()
-    End Sub
-
     Private Shared Sub AddLine(f As NewSalePharma, code As String, quantity As String, Optional batch As String = Nothing)
-        TypeCode(f, code)
+        TypeAndLeave(f.txtProductCode, code, f.txtQuantity)
         If batch IsNot Nothing Then f.cmbBatchNo.SelectedItem = batch
         f.txtQuantity.Text = quantity
         f.btnAdd.PerformClick()
     End Sub
-
-    ''' <summary>Answers Mono's save dialog (a form with a file name box and a Save button) with the given file.</summary>
-    Private Shared Function SaveAs(file As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim save = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
-                   If save Is Nothing Then Return False
-                   AllControls(f).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                   save.PerformClick()
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>Answers the Find Item dialog: searches by name, selects the first row and presses Select.</summary>
-    Private Shared Function PickInFindItem(name As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim find = TryCast(f, FindItem)
-                   If find Is Nothing Then Return False
-                   find.txtSearch.Text = name
-                   Raise(find.txtSearch, "OnKeyUp", New KeyEventArgs(Keys.N))
-                   find.lvRecords.Items(0).Selected = True
-                   find.btnSelect.PerformClick()
-                   Return True
-               End Function
-    End Function
 
     <Fact>
     Public Sub NewSaleSavesTheLinesLowersStockAndBatchAndBooksTheUnpaidPart()
@@ -131,7 +89,7 @@ Public Class SalesTests
                            f.btnSave.PerformClick()
                            AddLine(f, "102", "51")
                            AddLine(f, "101", "41", "B2")
-                           TypeCode(f, "102")
+                           TypeAndLeave(f.txtProductCode, "102", f.txtQuantity)
                            f.txtDiscount.Text = "120"
                            f.btnAdd.PerformClick()
                            Assert.Equal({"Melderex: Please add some Product Rows",
@@ -198,7 +156,7 @@ Public Class SalesTests
                            f.txtPaidAmount.Text = "40"
                            f.btnPreview.PerformClick()
                            Dim preview = Application.OpenForms.Cast(Of Form)().Single(Function(x) x.Text = "Print Preview")
-                           Dim invoice = CType(CType(preview.GetType().GetField("_report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(preview), XtraReportSalesInvoice).DataSource, DataSet)
+                           Dim invoice = CType(CType(PreviewReport(), XtraReportSalesInvoice).DataSource, DataSet)
                            Assert.Equal("City Pharmacy L-42", Row(invoice, "Options", "BusinessTitle", "LicenseNo"))
                            Assert.Equal("Panadol 2 16|Bandage 1 20", Row(invoice, "Products", "Name", "Quantity", "LineTotal"))
                            Assert.Equal("1 36 40 4", Row(invoice, "Totals", "SaleID", "TotalAmount", "PaidAmount", "Balance"))
@@ -318,10 +276,6 @@ Public Class SalesTests
         End Using
     End Sub
 
-    Private Shared Function Ids(lv As ListView) As String
-        Return String.Join(" ", lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-    End Function
-
     <Fact>
     Public Sub SalesRegisterShowsByDateCustomerAndNumberAndExportsTheSales()
         Dim file = Path.Combine(Path.GetTempPath(), "melderex-sales-" & Guid.NewGuid().ToString("N") & ".xls")
@@ -339,7 +293,7 @@ Public Class SalesTests
             Next
             db.Exec("Insert Into SaleReturn (SaleID, SubTotal, Discount, TotalAmount, PaidAmount, SaleDate, CustomerCode) Values (2, 10, 0, 10, 10, @p0, '2')", TestDb.Stamp(Date.Now))
             Ui.Run(Sub()
-                       Using d As New Dialogs(SaveAs(file))
+                       Using d As New Dialogs(Function(f) FillFileDialog(f, file))
                            Dim main = OpenMain()
                            main.BarButtonItem30.PerformClick()
                            Dim r = Child(Of SalesRegister)(main)
@@ -487,11 +441,6 @@ Public Class SalesTests
         Return String.Join(" ", f.lvRecords.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(column).Text))
     End Function
 
-    Private Shared Sub Search(f As FindItem, text As String)
-        f.txtSearch.Text = text
-        Raise(f.txtSearch, "OnKeyUp", New KeyEventArgs(Keys.A))
-    End Sub
-
     <Fact>
     Public Sub FindItemSearchesByEachFieldAndSelectHandsTheItemBack()
         Using db As New TestDb
@@ -504,22 +453,22 @@ Public Class SalesTests
                            Assert.Equal("Bandage Panadol", Listed(f, 1))
                            Assert.Equal("7", f.lvRecords.Items(1).SubItems(5).Text)
                            f.rbCode.Checked = True
-                           Search(f, "101")
+                           TypeInto(f.txtSearch, "101")
                            Assert.Equal("101", Listed(f))
                            f.rdFormulation.Checked = True
-                           Search(f, "Dress")
+                           TypeInto(f.txtSearch, "Dress")
                            Assert.Equal("102", Listed(f))
                            f.rdBarcode.Checked = True
-                           Search(f, "1111")
+                           TypeInto(f.txtSearch, "1111")
                            Assert.Equal("101", Listed(f))
                            f.rbName.Checked = True
                            f.chkBatchNo.Checked = True
-                           Search(f, "Pan")
+                           TypeInto(f.txtSearch, "Pan")
                            Assert.Equal({"101 101", "B1 B2", "5 2"}, {Listed(f), Listed(f, 6), Listed(f, 5)})
-                           Search(f, "zzz")
+                           TypeInto(f.txtSearch, "zzz")
                            f.btnSelect.PerformClick()
                            Assert.False(f.IsDisposed)
-                           Search(f, "Pan")
+                           TypeInto(f.txtSearch, "Pan")
                            f.lvRecords.Items(1).Selected = True
                            f.btnSelect.PerformClick()
                            Assert.Equal({"101", "Panadol"}, {SelectedFindItemCode, SelectedFindItemName})
@@ -541,7 +490,7 @@ Public Class SalesTests
                                                   Dim find = TryCast(form, FindItem)
                                                   If find Is Nothing Then Return False
                                                   If pick Is Nothing Then find.btnCancel.PerformClick() : Return True
-                                                  Search(find, pick)
+                                                  TypeInto(find.txtSearch, pick)
                                                   find.lvRecords.Items(0).Selected = True
                                                   find.btnSelect.PerformClick()
                                                   Return True
