@@ -273,15 +273,15 @@ CREATE TABLE [DailyExpenses] (
 );
 
 CREATE TABLE [DailyExpenseTypes] (
-    [Category] nvarchar(100) NOT NULL
+    [Category] nvarchar(100) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [MonthlyExpenseTypes] (
-    [Category] nvarchar(100) NOT NULL
+    [Category] nvarchar(100) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [Countries] (
-    [Country] nvarchar(50) NOT NULL
+    [Country] nvarchar(50) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [Country] (
@@ -289,15 +289,15 @@ CREATE TABLE [Country] (
 );
 
 CREATE TABLE [Companies] (
-    [Company] nvarchar(100) NOT NULL
+    [Company] nvarchar(100) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [Categories] (
-    [Category] nvarchar(100) NOT NULL
+    [Category] nvarchar(100) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [Units] (
-    [Unit] nvarchar(50) NOT NULL
+    [Unit] nvarchar(50) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [ProductUnits] (
