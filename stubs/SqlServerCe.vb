@@ -473,6 +473,7 @@ Namespace System.Data.SqlServerCe
                             If stmt(0).IsWord("create") AndAlso stmt.Count > 1 AndAlso stmt(1).IsWord("table") Then FixCreateTable(stmt)
                             If hints IsNot Nothing AndAlso hints.Count = 0 AndAlso stmt(0).IsWord("select") Then GetHints(stmt, hints)
                             sb.Append(New Conv(stmt, conn).Run()).Append(";")
+                            If stmt(0).IsWord("create") AndAlso stmt.Count > 1 AndAlso stmt(1).IsWord("table") Then sb.Append(DateTriggers(stmt))
                             stmt = New List(Of Node)
                         End Sub
             Dim i = 0
@@ -696,6 +697,21 @@ Namespace System.Data.SqlServerCe
             Next
             g.Kids = kids
         End Sub
+
+        ' SQL Server converts text given for a datetime column into a date: a trigger on each datetime column stores
+        ' text written in another form (e.g. "12/15/2026 18:43:34") as the "yyyy-MM-dd HH:mm:ss" the dates are held in.
+        Private Shared Function DateTriggers(stmt As List(Of Node)) As String
+            Dim g = stmt.FirstOrDefault(Function(n) n.Kind = "g"c)
+            If g Is Nothing OrElse stmt.Count < 3 Then Return ""
+            Dim table = stmt(2).Text, sb As New StringBuilder
+            For Each d In SplitArgs(g.Kids).Where(Function(x) x.Count >= 2 AndAlso Not x(0).IsWord("constraint", "primary", "unique", "foreign", "check") AndAlso x(1).IsWord("datetime", "date", "smalldatetime"))
+                Dim c = d(0).Text, name = (table & "_" & c).Replace("[", "").Replace("]", "").Replace("""", "")
+                Dim body = " WHEN typeof(NEW." & c & ") = 'text' AND NEW." & c & " NOT GLOB '[0-9][0-9][0-9][0-9]-[0-9][0-9]-[0-9][0-9]*' BEGIN UPDATE " & table & " SET " & c & " = coalesce(tsql('datetime', " & c & "), " & c & ") WHERE rowid = NEW.rowid; END;"
+                sb.Append("CREATE TRIGGER [" & name & "_insert] AFTER INSERT ON " & table & body)
+                sb.Append("CREATE TRIGGER [" & name & "_update] AFTER UPDATE OF " & c & " ON " & table & body)
+            Next
+            Return sb.ToString
+        End Function
 
         ' Turns one statement or expression list into SQLite text.
         Private Class Conv
