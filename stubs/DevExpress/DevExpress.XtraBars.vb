@@ -909,11 +909,14 @@ Namespace DevExpress.XtraBars.Docking2010.Views
                 If TypeOf c Is MdiClient Then c.BringToFront()
             Next
             AddHandler parent.MdiChildActivate, AddressOf OnMdiChildActivate
+            AddHandler parent.Shown, AddressOf OnMdiChildActivate
         End Sub
 
+        ' Also runs when the parent is first shown: children shown while it loaded kept their design size.
         Private Sub OnMdiChildActivate(sender As Object, e As EventArgs)
             Dim child = _parent.ActiveMdiChild
             If child IsNot Nothing AndAlso Not child.IsDisposed AndAlso Find(child) Is Nothing Then Add(child)
+            If child IsNot Nothing AndAlso Not child.IsDisposed Then Maximize(child)
             For Each d In _documents
                 d.Button.Checked = d.Form Is child
             Next
@@ -939,9 +942,18 @@ Namespace DevExpress.XtraBars.Docking2010.Views
             AddHandler form.FormClosed, Sub() Remove(doc)
             AddHandler form.Disposed, Sub() Remove(doc)
             If Not form.Visible Then form.Show()
-            form.WindowState = FormWindowState.Maximized
+            Maximize(form)
             Return doc
         End Function
+
+        ' Mono puts the other children back to their normal size when one is maximised, and a child maximised
+        ' before it is laid out can keep its state without its size: each is maximised anew when it comes forward.
+        Private Sub Maximize(form As Form)
+            Dim client = _parent?.Controls.OfType(Of MdiClient)().FirstOrDefault()
+            If form.WindowState = FormWindowState.Maximized AndAlso (client Is Nothing OrElse form.Width >= client.ClientSize.Width) Then Return
+            form.WindowState = FormWindowState.Normal
+            form.WindowState = FormWindowState.Maximized
+        End Sub
 
         Private Sub Remove(doc As BaseDocument)
             If Not _documents.Remove(doc) Then Return
