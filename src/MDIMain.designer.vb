@@ -860,10 +860,9 @@ Partial Public Class MDIMain
         'LinkLabelWelcome
         '
         Me.LinkLabelWelcome.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LinkLabelWelcome.AutoSize = True
-        Me.LinkLabelWelcome.Location = New System.Drawing.Point(940, 5)
+        Me.LinkLabelWelcome.Location = New System.Drawing.Point(770, 3)
         Me.LinkLabelWelcome.Name = "LinkLabelWelcome"
-        Me.LinkLabelWelcome.Size = New System.Drawing.Size(55, 13)
+        Me.LinkLabelWelcome.Size = New System.Drawing.Size(250, 17)
         Me.LinkLabelWelcome.TabIndex = 2
         Me.LinkLabelWelcome.TabStop = True
         Me.LinkLabelWelcome.Text = "Welcome"
