@@ -40,6 +40,15 @@ Namespace My
         End Sub
 
         ''' <summary>
+        ''' An error that a screen's handler leaves unhandled is reported and the program goes on,
+        ''' as it does on Windows, instead of ending and losing the open screens' unsaved work.
+        ''' </summary>
+        Private Sub MyApplication_UnhandledException(sender As Object, e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            e.ExitApplication = False
+            MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
+        End Sub
+
+        ''' <summary>
         ''' Splits the schema script into statements: a statement ends with a ";" at the end of a
         ''' line or with a line holding only "GO". Lines starting with "--" are comments.
         ''' </summary>
