@@ -75,6 +75,8 @@ Public Class ReportsTests
             db.AddCustomer(1, "Bilal", 30)
             db.AddCustomer(2, "Asad")
             db.AddSupplier(1, "Zafar Pharma", -500)
+            db.AddSale(3, New Date(2024, 4, 2, 11, 0, 0), 70, 70)
+            db.AddSaleLine(3, 1, 1, 7, 70, 42)
             db.Exec("Insert Into Transactions (TransID, TransDate, Account, Source, SourceNo, Memo, DebitAmount, CreditAmount) Values " &
                     "(1, '2024-03-10 10:00:00', 'PettyCash', 'Daily Expenses', -1, '', 40, 0), (2, '2024-03-10 11:00:00', 'BankCash', 'Add Cash To Bank', -1, '', 0, 100), " &
                     "(3, '2024-03-10 12:00:00', 'Payables', 'Purchase Bill', 1, '', 70, 0), (4, '2024-03-10 13:00:00', 'PettyCash', 'Sale', 1, '', 0, 0)")
@@ -82,11 +84,12 @@ Public Class ReportsTests
                        Using New Dialogs
                            Dim main = OpenMain()
                            Dim saleWise = Rows(OpenReport(main, main.BarButtonItem25))
-                           Assert.Equal({21.5D, 12D}, saleWise.Select(Function(x) CDec(x("Profit"))).ToArray())
-                           Dim monthly = Rows(OpenReport(main, main.BarButtonItem39)).Single()
-                           Assert.Equal({"March-2024", "540", "-506.5"}, {CStr(monthly("DateName")), CStr(CDec(monthly("Expense"))), CStr(CDec(monthly("NetProfit")))})
+                           Assert.Equal({21.5D, 12D, 28D}, saleWise.Select(Function(x) CDec(x("Profit"))).ToArray())
+                           ' March has daily and monthly expenses, April none (counted as 0).
+                           Dim monthly = Rows(OpenReport(main, main.BarButtonItem39)).ToDictionary(Function(x) CStr(x("DateName")))
+                           Assert.Equal({"540", "-506.5", "0", "28"}, {monthly("March-2024")("Expense"), monthly("March-2024")("NetProfit"), monthly("April-2024")("Expense"), monthly("April-2024")("NetProfit")}.Select(Function(v) CStr(CDec(v))))
                            Dim yearly = Rows(OpenReport(main, main.BarButtonItem40)).Single()
-                           Assert.Equal({"2024", "280"}, {CStr(yearly("Year")), CStr(CDec(yearly("TotalAmount")))})
+                           Assert.Equal({"2024", "350"}, {CStr(yearly("Year")), CStr(CDec(yearly("TotalAmount")))})
                            Assert.Equal("Stationery", Rows(OpenReport(main, main.BarButtonItem46)).Single()("Expense"))
                            Assert.Equal("March", Rows(OpenReport(main, main.BarButtonItem47)).Single()("Month"))
                            Assert.Equal({"Asad:0", "Bilal:30"}, Rows(OpenReport(main, main.BarButtonItem41)).Select(Function(x) x("Name") & ":" & CDec(x("Balance (Receivables)"))).ToArray())
@@ -152,7 +155,8 @@ Public Class ReportsTests
 
                            main.BarButtonItem44.PerformClick()
                            Dim expiry = CType(Child(Of ExpiryReport)(main).DataGridView1.DataSource, DataTable)
-                           Assert.Equal("1|B1|5", String.Join("|", expiry.Rows.Cast(Of DataRow)().Select(Function(x) x("ProductCode") & "|" & x("BatchNo") & "|" & x("Stock (Packs)"))))
+                           Assert.Equal("1|B1|5|" & Date.Today.AddDays(10).ToString("dd-MMM-yyyy", Globalization.CultureInfo.InvariantCulture),
+                                        String.Join("|", expiry.Rows.Cast(Of DataRow)().Select(Function(x) x("ProductCode") & "|" & x("BatchNo") & "|" & x("Stock (Packs)") & "|" & x("ExpiryDate"))))
 
                            main.BarButtonItem45.PerformClick()
                            Assert.Equal(3, CType(Child(Of InventoryReport)(main).DataGridView1.DataSource, DataTable).Rows.Count)
@@ -182,7 +186,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub AlertsOpenTheStockReportsAtStartAndDailyOnlyWhenTurnedOn()
+    Public Sub AlertsOpenTheStockReportsAtStartAndDailyOnlyWhenTurnedOnAndDue()
         Using db As New TestDb
             AddStock(db)
             Ui.Run(Sub()
@@ -207,6 +211,15 @@ Public Class ReportsTests
                            main.Timer1.Interval = 100
                            Pump(400)
                            Assert.True(Saw(d, "Low Stock Alert!!!") >= 2 AndAlso Saw(d, "Expiry Items Alert!!!") >= 2)
+                           CloseForms()
+                       End Using
+                   End Sub)
+            ' Left: a batch expiring soon without stock (B3) and one in stock expiring after the 30 days (B2).
+            db.Exec("Update ExpiryManager Set Stock = 0 Where BatchNo = 'B1'")
+            Ui.Run(Sub()
+                       Using d As New Dialogs
+                           OpenMain()
+                           Assert.Equal({1, 0}, {Saw(d, "Low Stock Alert!!!"), Saw(d, "Expiry Items Alert!!!")})
                            CloseForms()
                        End Using
                    End Sub)
@@ -297,8 +310,10 @@ Public Class ReportsTests
                            Dim v = Child(Of ViewAccounts)(main)
                            Assert.Equal({"850", "450", "520", "30"}, {v.txtPettyCash.Text, v.txtBankCash.Text, v.txtPayables.Text, v.txtReceivables.Text})
                            db.Exec("Update Accounts Set AccountValue = 900 Where AccountName = 'PettyCash'")
+                           db.Exec("Update Customers Set Balance = 0")
+                           db.Exec("Update Suppliers Set Balance = 0")
                            v.Button1.PerformClick()
-                           Assert.Equal("900", v.txtPettyCash.Text)
+                           Assert.Equal({"900", "0", "0"}, {v.txtPettyCash.Text, v.txtPayables.Text, v.txtReceivables.Text})
                            CloseForms()
                        End Using
                    End Sub)

@@ -284,7 +284,8 @@ Public Class SalesTests
             db.AddCustomer(1, "Ali Khan", 90)
             db.AddCustomer(2, "Sara Bibi")
             db.AddSale(1, Date.Today.AddDays(-3), 190, 100, "1")
-            db.AddSale(2, Date.Now.AddMinutes(-2), 40, 40, "2")
+            Dim sold = Date.Now.AddMinutes(-2)
+            db.AddSale(2, sold, 40, 40, "2")
             db.AddSale(3, Date.Today.AddDays(-40), 60, 60, "1")
             db.AddSale(4, Date.Now.AddMinutes(-1), 20, 20)
             AddLine(db, 1, 1, 101, "Loose", 8, 1, 5, "B1")
@@ -298,6 +299,7 @@ Public Class SalesTests
                            main.BarButtonItem30.PerformClick()
                            Dim r = Child(Of SalesRegister)(main)
                            Assert.Equal({"1", "2 4", "2"}, {Ids(r.lvOpenBill), Ids(r.lvClosedBills), Ids(r.lvSaleReturns)})
+                           Assert.Equal(sold.ToString("dd-MMM-yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture), r.lvClosedBills.Items(0).Text)
                            Assert.Equal("90.00", r.txtSRDueAmount.Text)
                            r.chkAll.Checked = False
                            r.btnShow.PerformClick()
@@ -445,16 +447,17 @@ Public Class SalesTests
     Public Sub FindItemSearchesByEachFieldAndSelectHandsTheItemBack()
         Using db As New TestDb
             AddProducts(db)
+            db.Exec("Update ProductsManager Set CurrentStockLoose = Case Code When 101 Then 150 Else -5 End")
             Ui.Run(Sub()
                        Using d As New Dialogs
                            Dim main = OpenMain()
                            main.BarButtonItem35.PerformClick()
                            Dim f = Child(Of FindItem)(main)
                            Assert.Equal("Bandage Panadol", Listed(f, 1))
-                           Assert.Equal("7", f.lvRecords.Items(1).SubItems(5).Text)
+                           Assert.Equal("0 7.5", Listed(f, 5))
                            f.rbCode.Checked = True
-                           TypeInto(f.txtSearch, "101")
-                           Assert.Equal("101", Listed(f))
+                           TypeInto(f.txtSearch, "10")
+                           Assert.Equal("101 102", Listed(f))
                            f.rdFormulation.Checked = True
                            TypeInto(f.txtSearch, "Dress")
                            Assert.Equal("102", Listed(f))
