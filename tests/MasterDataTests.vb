@@ -164,6 +164,30 @@ Public Class MasterDataTests
     End Sub
 
     <Fact>
+    Public Sub CompaniesDialogRefusesASecondCompanyOfTheSameName()
+        Using db As New TestDb
+            Ui.Run(Sub()
+                       Using d As New Dialogs(Function(f)
+                                                  Dim c = TryCast(f, Companies)
+                                                  If c Is Nothing Then Return False
+                                                  Return Later(f, Sub()
+                                                                      c.txtCompany.Text = "Searle" : c.Button2.PerformClick()
+                                                                      c.txtCompany.Text = "Searle" : c.Button2.PerformClick()
+                                                                      c.Button1.PerformClick()
+                                                                  End Sub)
+                                              End Function)
+                           Dim main = OpenMain()
+                           main.BarButtonItem10.PerformClick()
+                           Child(Of ProductsManagerPharma)(main).Button3.PerformClick()
+                           Assert.Equal({"Violation of PRIMARY KEY constraint 'PK_Companies'. Cannot insert duplicate key in object 'Companies'. The duplicate key is (Company)."}, Said(d))
+                           CloseForms()
+                       End Using
+                   End Sub)
+            Assert.Equal(1L, CLng(db.Scalar("Select Count(*) From Companies Where Company='Searle'")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CustomersAreAddedFoundAndUpdated()
         Using db As New TestDb
             Ui.Run(Sub()
