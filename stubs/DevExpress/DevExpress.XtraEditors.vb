@@ -45,8 +45,19 @@ Namespace DevExpress.XtraEditors
         End Function
     End Module
 
+    ''' <summary>A form that keeps its designed layout, as on its real host: the designers' AutoScaleMode Font
+    ''' (for a 6 x 13 font) is taken as None, since Mono's wider default font (7 x 14) would scale every control.</summary>
     Public Class XtraForm
         Inherits Form
+
+        Public Shadows Property AutoScaleMode As System.Windows.Forms.AutoScaleMode
+            Get
+                Return MyBase.AutoScaleMode
+            End Get
+            Set(value As System.Windows.Forms.AutoScaleMode)
+                MyBase.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+            End Set
+        End Property
     End Class
 
     Public NotInheritable Class XtraMessageBox
