@@ -470,10 +470,11 @@ Namespace System.Data.SqlServerCe
             Dim sb As New StringBuilder, stmt As New List(Of Node)
             Dim flush = Sub()
                             If stmt.Count = 0 Then Return
-                            If stmt(0).IsWord("create") AndAlso stmt.Count > 1 AndAlso stmt(1).IsWord("table") Then FixCreateTable(stmt)
+                            Dim isCreateTable = stmt(0).IsWord("create") AndAlso stmt.Count > 1 AndAlso stmt(1).IsWord("table")
+                            If isCreateTable Then FixCreateTable(stmt)
                             If hints IsNot Nothing AndAlso hints.Count = 0 AndAlso stmt(0).IsWord("select") Then GetHints(stmt, hints)
                             sb.Append(New Conv(stmt, conn).Run()).Append(";")
-                            If stmt(0).IsWord("create") AndAlso stmt.Count > 1 AndAlso stmt(1).IsWord("table") Then sb.Append(DateTriggers(stmt))
+                            If isCreateTable Then sb.Append(DateTriggers(stmt))
                             stmt = New List(Of Node)
                         End Sub
             Dim i = 0

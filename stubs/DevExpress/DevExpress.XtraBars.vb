@@ -915,8 +915,9 @@ Namespace DevExpress.XtraBars.Docking2010.Views
         ' Also runs when the parent is first shown: children shown while it loaded kept their design size.
         Private Sub OnMdiChildActivate(sender As Object, e As EventArgs)
             Dim child = _parent.ActiveMdiChild
-            If child IsNot Nothing AndAlso Not child.IsDisposed AndAlso Find(child) Is Nothing Then Add(child)
-            If child IsNot Nothing AndAlso Not child.IsDisposed Then Maximize(child)
+            If child IsNot Nothing AndAlso Not child.IsDisposed Then
+                If Find(child) Is Nothing Then Add(child) Else Maximize(child)
+            End If
             For Each d In _documents
                 d.Button.Checked = d.Form Is child
             Next
