@@ -1,5 +1,11 @@
 Public Class CustomersManager
 
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' As in SuppliersManager: the Countries dialog may change the list, so it is refilled.
+        Countries.ShowDialog()
+        Populatecountries()
+    End Sub
+
     Private Sub Populatecountries()
         cmbCountry.Items.Clear()
         ' The combo is sorted, and a country is selected by matching its text against these items.
