@@ -305,7 +305,7 @@ CREATE TABLE [ProductUnits] (
 );
 
 CREATE TABLE [Designations] (
-    [Designation] nvarchar(100) NOT NULL
+    [Designation] nvarchar(100) NOT NULL PRIMARY KEY
 );
 
 CREATE TABLE [HospitalInfo] (
