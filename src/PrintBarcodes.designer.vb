@@ -50,7 +50,6 @@ Partial Class PrintBarcodes
         Me.cmbProducts.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
         Me.cmbProducts.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cmbProducts.FormattingEnabled = True
-        Me.cmbProducts.ItemHeight = 13
         Me.cmbProducts.Items.AddRange(New Object() {"Pack", _
                                                     "Loose"})
         Me.cmbProducts.Location = New System.Drawing.Point(156, 51)

@@ -304,7 +304,6 @@ Partial Class PurchaseBillPharma
         Me.cmbProducts.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
         Me.cmbProducts.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cmbProducts.FormattingEnabled = True
-        Me.cmbProducts.ItemHeight = 13
         Me.cmbProducts.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbProducts.Location = New System.Drawing.Point(107, 41)
         Me.cmbProducts.Name = "cmbProducts"
@@ -332,7 +331,6 @@ Partial Class PurchaseBillPharma
         '
         Me.cmbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbType.FormattingEnabled = True
-        Me.cmbType.ItemHeight = 13
         Me.cmbType.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbType.Location = New System.Drawing.Point(107, 98)
         Me.cmbType.Name = "cmbType"

@@ -243,7 +243,6 @@ Partial Class PurchaseReturn
         Me.cmbProducts.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
         Me.cmbProducts.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cmbProducts.FormattingEnabled = True
-        Me.cmbProducts.ItemHeight = 13
         Me.cmbProducts.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbProducts.Location = New System.Drawing.Point(107, 72)
         Me.cmbProducts.Name = "cmbProducts"
@@ -370,7 +369,6 @@ Partial Class PurchaseReturn
         '
         Me.cmbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbType.FormattingEnabled = True
-        Me.cmbType.ItemHeight = 13
         Me.cmbType.Items.AddRange(New Object() {"Pack", "Loose"})
         Me.cmbType.Location = New System.Drawing.Point(128, 482)
         Me.cmbType.Name = "cmbType"
