@@ -341,7 +341,10 @@ Namespace DevExpress.Utils
             Dim icon As Image = Nothing
             If ImageList IsNot Nothing Then icon = ImageList.Images(ImageIndex)
             Dim hint As New HintWindow(text, If(Appearance.Font, SystemFonts.DefaultFont), icon)
-            hint.Location = location
+            ' As on its real host, the whole hint stays inside the working area of the screen the point is on.
+            Dim area As Rectangle = Screen.GetWorkingArea(location)
+            Dim size As Size = hint.GetPreferredSize(Size.Empty)
+            hint.Location = New Point(Math.Max(area.Left, Math.Min(location.X, area.Right - size.Width)), Math.Max(area.Top, Math.Min(location.Y, area.Bottom - size.Height)))
             hint.Show()
             Dim closer As New Timer With {.Interval = Math.Max(1, AutoPopDelay)}
             AddHandler closer.Tick, Sub()

@@ -102,6 +102,20 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             AutoSize = True
         End Sub
+
+        ''' <summary>Mono's font is wider than the one the designers measured: a growing label keeps to its designed
+        ''' space, up to the next control beside it on the right, so the label is cut, not that control.</summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            If Not AutoSize OrElse Parent Is Nothing Then Return
+            Dim room As Integer = Integer.MaxValue
+            For Each beside As Control In Parent.Controls
+                If beside IsNot Me AndAlso beside.Left > Left AndAlso beside.Top < Bottom AndAlso beside.Bottom > Top Then room = Math.Min(room, beside.Left - Left)
+            Next
+            If room = Integer.MaxValue Then Return
+            MaximumSize = New Size(room, Height)
+            AutoEllipsis = True
+        End Sub
     End Class
 
     Public Class PanelControl
