@@ -395,4 +395,37 @@ Namespace DevExpress.Utils
         End Class
     End Class
 
+    ''' <summary>Not a DevExpress type: the one base of the stand-ins' collections whose owner rebuilds
+    ''' itself on Changed, raised on every change.</summary>
+    Public Class ChangeNotifyingCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+        Friend Event Changed As EventHandler
+
+        Public Sub AddRange(items As T())
+            For Each i In items
+                Add(i)
+            Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As T)
+            MyBase.SetItem(index, item)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
 End Namespace

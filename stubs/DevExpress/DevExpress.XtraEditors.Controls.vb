@@ -202,28 +202,7 @@ Namespace DevExpress.XtraEditors.Controls
 
     ''' <summary>The items of a combo box editor; Changed is raised on every change.</summary>
     Public Class ComboBoxItemCollection
-        Inherits Collection(Of Object)
-        Friend Event Changed As EventHandler
-
-        Protected Overrides Sub InsertItem(index As Integer, item As Object)
-            MyBase.InsertItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As Object)
-            MyBase.SetItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
+        Inherits DevExpress.Utils.ChangeNotifyingCollection(Of Object)
     End Class
 
     Public Class ButtonPressedEventArgs
