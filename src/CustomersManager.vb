@@ -127,7 +127,7 @@ Public Class CustomersManager
                 txtRemarks.Text = drd("Remarks")
                 txtTel.Text = drd("Telephone")
                 txtWebsite.Text = drd("Website")
-                If drd("Country") = String.Empty Or drd("Country") Is DBNull.Value = True Then
+                If drd("Country") Is DBNull.Value OrElse drd("Country") = String.Empty Then
                     cmbCountry.SelectedIndex = -1
                 Else
                     cmbCountry.SelectedItem = drd("Country")
