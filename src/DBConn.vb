@@ -61,12 +61,15 @@ Public Class DBConn
         TransStarted = False
     End Sub
     Public Sub RollbackTransaction()
-        ' Errors are swallowed. If Rollback throws, TransStarted stays True and Cmd keeps Trans.
+        ' Errors are swallowed, as callers roll back from their own Catch, also before a
+        ' transaction began. If Rollback throws, the transaction state is still cleared.
         Try
             Trans.Rollback()
             Cmd.Transaction = Nothing
             TransStarted = False
         Catch ex As Exception
+            Cmd.Transaction = Nothing
+            TransStarted = False
         End Try
     End Sub
     Public Function ExecuteNonQuery(ByVal Query As String) As Integer
