@@ -228,12 +228,16 @@ Public Class EmployeeManager
 
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
 
-        If cmbAccounts.SelectedIndex = -1 Then
+        If ListEmployees.SelectedIndex = -1 Then
+            MsgBox("Please select some employee")
+            Exit Sub
+
+        ElseIf cmbAccounts.SelectedIndex = -1 Then
             MsgBox("Please select some account")
             cmbAccounts.Focus()
             Exit Sub
 
-        ElseIf txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        ElseIf txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
@@ -277,12 +281,16 @@ Public Class EmployeeManager
 
     Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles Button6.Click
 
-        If cmbAccounts.SelectedIndex = -1 Then
+        If ListEmployees.SelectedIndex = -1 Then
+            MsgBox("Please select some employee")
+            Exit Sub
+
+        ElseIf cmbAccounts.SelectedIndex = -1 Then
             MsgBox("Please select some account")
             cmbAccounts.Focus()
             Exit Sub
 
-        ElseIf txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        ElseIf txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
