@@ -11,7 +11,7 @@ Public Class ExpenseReport
         ' Both bounds and each row become first-of-month dates, so the start and end months are
         ' inclusive; months 1 to 3 of one year return three months.
         SQL = SQL & "Where" & vbTab & " Cast(Cast([Year] as nvarchar)+'-' + Cast([Month] AS nvarchar)+'-01' AS datetime) Between Cast(Cast(" & dtpStartMonth.Value.Year.ToString & " as nvarchar)+'-' + cast(" & dtpStartMonth.Value.Month.ToString() & " as nvarchar)+'-01' as datetime) And Cast(Cast(" & dtpEndMonth.Value.Year.ToString & " as nvarchar)+'-' + cast(" & dtpEndMonth.Value.Month.ToString() & " as nvarchar)+'-01' as datetime)"
-        SQL = SQL & " Order By [Month], [Year]"
+        SQL = SQL & " Order By MonthlyExpenses.[Year], MonthlyExpenses.[Month]"
         Try
             DB.Open()
             DB.FillDataSet(ds, "Expenses", SQL)
