@@ -26,7 +26,7 @@ Public Class ExpiryReport
                        "from ExpiryManager X Inner Join " & _
                        "ProductsManager P " & _
                        "ON P.Code=X.ProductCode Where ExpiryDate < (getdate()+" & Val(Delay).ToString(Globalization.CultureInfo.InvariantCulture) & ") and stock > 0 "
-            SQL = SQL & " order by ExpiryDate, [Stock (Packs)] "
+            SQL = SQL & " order by X.ExpiryDate, [Stock (Packs)] "
             DB.FillDataSet(dsReport, "Expiry", SQL)
             DataGridView1.DataSource = dsReport.Tables("Expiry")
 
