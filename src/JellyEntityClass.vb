@@ -18,7 +18,7 @@ Public Class JellyEntityClass
         Me.Visble = Visble
         Me.ControlType = ControlType
         Me.DefaultValue = DefaultValue
-        IsReadonly = IsReadOnly
+        Me.IsReadonly = IsReadOnly
     End Sub
 
     Public Enum JellyValidationRules
