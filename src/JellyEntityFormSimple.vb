@@ -169,7 +169,7 @@ Public Class JellyEntityFormSimple
             If ValidateControls() = False Then Exit Sub
             ' The report reads the token back from the database by VisitID, so the save runs
             ' before the dataset is filled.
-            Call SaveVerticalGridRecord(VGridControlDetails, EntityList, DBTableName, DBKeyColumnName, GetVerticalGridColumnValue(VGridControlDetails, DBKeyColumnName))
+            If SaveVerticalGridRecord(VGridControlDetails, EntityList, DBTableName, DBKeyColumnName, GetVerticalGridColumnValue(VGridControlDetails, DBKeyColumnName)) = False Then Exit Sub
             FillDevexGrid(GridControlMain, GridViewMain, DBTableName, EntityList)
 
             Dim ds As New DSToken
@@ -465,13 +465,15 @@ Public Class JellyEntityFormSimple
             Child.Appearance.Options.UseTextOptions = True
             Child.Appearance.TextOptions.HAlignment = HorzAlignment.Near
 
-            ' A row goes into chiCat, the category created most recently. When its category
-            ' already exists, that category is not looked up again. Entries of one category should
-            ' therefore be listed next to each other in EntityList.
+            ' A row goes into chiCat, its own category. When its category already exists, that
+            ' category is looked up by name, so entries of one category may be spread through
+            ' EntityList.
             If Not VerticalGridRowExists(VGridControlDetails, GroupRow.Category) Then
                 chiCat = New CategoryRow(GroupRow.Category)
                 chiCat.Name = GroupRow.Category
                 VGridControlDetails.Rows.Add(chiCat)
+            Else
+                chiCat = CType(VGridControlDetails.Rows(GroupRow.Category), CategoryRow)
             End If
 
             chiCat.ChildRows.Add(Child)

@@ -299,7 +299,7 @@ Partial Public Class PatientHistory
             ShowMessageToast(Me, "Please Select Patient/Visit Record", JellyEntityFormSimple.ToastPosition.CurrentMousePosition, JellyEntityFormSimple.ToastIcon.Information)
             Exit Sub
         End If
-        SaveVerticalGridRecord(VGridSurgery, EntityList_Surgery, "SurgicalVisits", "VisitID", SelectedVisitID)
+        If SaveVerticalGridRecord(VGridSurgery, EntityList_Surgery, "SurgicalVisits", "VisitID", SelectedVisitID) = False Then Exit Sub
         ShowMessageToast(Me, "Surgery Information Recorded.", JellyEntityFormSimple.ToastPosition.CurrentMousePosition, JellyEntityFormSimple.ToastIcon.Information)
 
     End Sub
@@ -310,8 +310,8 @@ Partial Public Class PatientHistory
             Exit Sub
         End If
         ' One click saves both the general and the obstetric ultrasound grids for the same visit.
-        SaveVerticalGridRecord(VGridGeneralUSG, EntityList_GeneralUSG, "GeneralUSG", "VisitID", SelectedVisitID)
-        SaveVerticalGridRecord(VGridObsUSG, EntityList_ObsUSG, "ObstetricUSG", "VisitID", SelectedVisitID)
+        If SaveVerticalGridRecord(VGridGeneralUSG, EntityList_GeneralUSG, "GeneralUSG", "VisitID", SelectedVisitID) = False Then Exit Sub
+        If SaveVerticalGridRecord(VGridObsUSG, EntityList_ObsUSG, "ObstetricUSG", "VisitID", SelectedVisitID) = False Then Exit Sub
         ShowMessageToast(Me, "Radiology Information Recorded.", JellyEntityFormSimple.ToastPosition.CurrentMousePosition, JellyEntityFormSimple.ToastIcon.Information)
 
     End Sub
