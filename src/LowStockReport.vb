@@ -40,9 +40,9 @@ Public Class LowStockReport
         Dim strSQL As String = ""
         dsReport = New DSRevenue
         ' Same pack conversion as LoadReport, but compared with the typed value instead of each
-        ' product's own minimum. Val and Str write the number with '.' as decimal separator,
-        ' whatever the culture.
-        strSQL = "Select Code as [Product Code], Name as [Product Name], Packs AS [Current Stock (Pack)] from (select *, Case When CurrentStockLoose <= 0 then 0 else (CurrentStockLoose/(cast(substring(packquantity,1,charindex('x',packquantity)-1) as int) * cast(substring(packquantity,charindex('x',packquantity)+1, len(packquantity)-charindex('x',packquantity)) as int))) end as Packs from ProductsManager ) P Where IsActive=1 And Packs < " & Str(Val(txtLowThreshold.Text)) & " and MinimumStockLevelPack <> -1"
+        ' product's own minimum. CDbl reads the typed value in the current culture and Str writes
+        ' the number with '.' as decimal separator, whatever the culture.
+        strSQL = "Select Code as [Product Code], Name as [Product Name], Packs AS [Current Stock (Pack)] from (select *, Case When CurrentStockLoose <= 0 then 0 else (CurrentStockLoose/(cast(substring(packquantity,1,charindex('x',packquantity)-1) as int) * cast(substring(packquantity,charindex('x',packquantity)+1, len(packquantity)-charindex('x',packquantity)) as int))) end as Packs from ProductsManager ) P Where IsActive=1 And Packs < " & Str(CDbl(txtLowThreshold.Text)) & " and MinimumStockLevelPack <> -1"
 
         ' Sorted by loose units rather than packs, so the lowest raw stock comes first.
         strSQL = strSQL & " Order By CurrentStockLoose asc "
