@@ -128,6 +128,11 @@ Partial Public Class MDIMain
                 mdlGeneral.ShowMessageToast(Me, "Database Restored Successfully.", JellyEntityFormSimple.ToastPosition.ScreenCenter, JellyEntityFormSimple.ToastIcon.Information)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Try
+                    ' Returns HMS to normal access after a failed restore.
+                    db.ExecuteNonQuery("Use Master" & vbCrLf & "ALTER DATABASE [HMS] SET MULTI_USER")
+                Catch
+                End Try
             Finally
                 ' Runs whether or not the restore succeeded.
                 db.Close()
@@ -302,7 +307,7 @@ Partial Public Class MDIMain
         ' month part of that date is used.
         strQuery &= "Select DateName(month, '2000-' + cast([Month] as nvarchar)+'-01') As [Month], [Year], Expense, Amount "
         strQuery &= "from MonthlyExpenses "
-        strQuery &= " Order By [Month], [Year]"
+        strQuery &= " Order By MonthlyExpenses.[Year], MonthlyExpenses.[Month]"
 
         objForm.Query = strQuery
         objForm.Title = "Monthly Expense Report"
