@@ -131,6 +131,7 @@ Partial Public Class MDIMain
     End Sub
 
     Private Sub MDIMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        SplashScreenManager1 = New SplashScreenManager(Me, GetType(WaitForm1), True, True)
         Try
             Dim txtApplicationName As String = ""
             Dim ExpiryDate As String = String.Empty
@@ -220,8 +221,6 @@ Partial Public Class MDIMain
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message)
         End Try
-
-        SplashScreenManager1 = New SplashScreenManager(Me, GetType(WaitForm1), True, True)
 
         LinkLabelWelcome.Text = "Welcome, " & LoginedName & "[" & LoginedRole & "]"
     End Sub
