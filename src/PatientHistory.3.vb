@@ -123,7 +123,7 @@ Partial Public Class PatientHistory
         Dim bw As BinaryWriter
         If bOpen = False Then
             xSave.OverwritePrompt = True
-            xSave.Filter = "File (*." & Ext & ")|*." & Ext + ""
+            xSave.Filter = "File (*" & Ext & ")|*" & Ext + ""
             xSave.AddExtension = True
             xSave.RestoreDirectory = True
             xSave.Title = "Where do you want to save the Report?"
@@ -138,12 +138,14 @@ Partial Public Class PatientHistory
             If FilePath Is Nothing = True Or FilePath = "" Then Exit Sub
         End If
 
-        ' Whichever branch ran above, the bytes are written to the Temp folder under the
-        ' application path using the stored file name, and that file is then opened with its
-        ' associated program.
-        FilePath = GetApplicationPath() & "\Temp\" & FileName
+        ' In open mode the bytes are written to the Temp folder under the application path
+        ' using the stored file name; in save mode they go to the chosen path. That file is
+        ' then opened with its associated program.
+        If bOpen Then
+            FilePath = GetApplicationPath() & "\Temp\" & FileName
+        End If
         'Write the bytes out to the disk
-        fs = New FileStream(FilePath, FileMode.OpenOrCreate, FileAccess.Write)
+        fs = New FileStream(FilePath, FileMode.Create, FileAccess.Write)
         bw = New BinaryWriter(fs)
         bw.Write(Bytes)
         bw.Flush()
