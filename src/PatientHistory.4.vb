@@ -133,7 +133,7 @@ Partial Public Class PatientHistory
         Dim strMRN As String = CStr(GridViewLabReports.GetDataRow(selectedIndexes(0))("MRN"))
         Dim strTestDate As Date = CDate(GridViewLabReports.GetDataRow(selectedIndexes(0))("TestDate"))
         Dim strTestName As String = CStr(GridViewLabReports.GetDataRow(selectedIndexes(0))("TestName"))
-        Dim strDocumentName As String = CStr(GridViewLabReports.GetDataRow(selectedIndexes(0))("DocumentName"))
+        Dim strDocumentName As String = Convert.ToString(GridViewLabReports.GetDataRow(selectedIndexes(0))("DocumentName"))
 
         LoadandOpenDocument(strTestDate, strTestName, strDocumentName, strMRN)
 
@@ -226,10 +226,14 @@ Partial Public Class PatientHistory
 
         Dim outStream As New System.IO.MemoryStream
         Dim imgByteArr As Byte()
-        ' Saving in the image's RawFormat keeps the encoding it was loaded with. The caller must
-        ' ensure Image is not Nothing.
-        PictureEditPatient.Image.Save(outStream, PictureEditPatient.Image.RawFormat)
-        imgByteArr = outStream.GetBuffer()
+        ' Saving in the image's RawFormat keeps the encoding it was loaded with; PNG is used when
+        ' that format has no encoder. The caller must ensure Image is not Nothing.
+        Dim imgFormat As System.Drawing.Imaging.ImageFormat = PictureEditPatient.Image.RawFormat
+        If Not Array.Exists(System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders(), Function(c) c.FormatID = imgFormat.Guid) Then
+            imgFormat = System.Drawing.Imaging.ImageFormat.Png
+        End If
+        PictureEditPatient.Image.Save(outStream, imgFormat)
+        imgByteArr = outStream.ToArray()
         outStream.Close()
 
         Dim DBCon As New DBConn
