@@ -331,6 +331,11 @@ Partial Public Class PatientHistory
         ' A null Status value also counts as empty here, since VB string comparison treats Nothing
         ' as equal to an empty string. Nothing is written in that case.
         If VisitStatus <> String.Empty Then
+            ' The shown visit detail may stay after its visit selection was cleared.
+            If SelectedVisitID = -1 Then
+                ShowMessageToast(Me, "Please Select Patient/Visit Record", JellyEntityFormSimple.ToastPosition.CurrentMousePosition, JellyEntityFormSimple.ToastIcon.Information)
+                Exit Sub
+            End If
             Dim conn = New DBConn
             Try
                 conn.Open()
