@@ -57,7 +57,7 @@ Partial Public Class PatientHistory
                     XtraTabPageConsentForm.Appearance.Header.ForeColor = Drawing.Color.Maroon
                     bTimerFlagConsentForm = False
                 Else
-                    XtraTabPageConsentForm.Text = StrDup(11, " ")
+                    XtraTabPageConsentForm.Text = StrDup(12, " ")
                     bTimerFlagConsentForm = True
                 End If
 

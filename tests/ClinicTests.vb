@@ -470,7 +470,7 @@ Public Class ClinicTests
                            Dim seen = Captions(ph)
                            Assert.Contains(StrDup(9, " "), seen(0))
                            Assert.Equal({"Prev. Medicine"}, seen(1))
-                           Assert.Contains(StrDup(11, " "), seen(2))
+                           Assert.Contains(StrDup(12, " "), seen(2))
                            ph.chkSigned.Checked = True
                            Assert.Equal({"Consent Form"}, Captions(ph)(2))
                            Click(ph, ph.GridViewPatients, 1)
