@@ -166,8 +166,12 @@ Public Class Payments
         End If
 
         For Each drBill As DataGridViewRow In dgvBills.Rows
+            drBill.Cells("Pay Now").Value = ""
+        Next
+
+        For Each drBill As DataGridViewRow In dgvBills.Rows
             ' The bill that absorbs the remainder gets a partial amount, and later rows are left
-            ' untouched.
+            ' blank.
             If (dblAmount <= CDbl(drBill.Cells("Due Amount").Value)) Then
                 drBill.Cells("Pay Now").Value = dblAmount.ToString("N2")
 
@@ -244,7 +248,7 @@ Public Class Payments
         For Each drBill As DataGridViewRow In dgvBills.Rows
             ' Blank "Pay Now" cells are skipped; any filled cell must be numeric and no more than
             ' that bill's due.
-            If ((drBill.Cells("Pay Now").Value <> "") And (drBill.Cells("Pay Now").Value IsNot DBNull.Value)) Then
+            If ((drBill.Cells("Pay Now").Value IsNot DBNull.Value) AndAlso (drBill.Cells("Pay Now").Value <> "")) Then
                 If (mdlGeneral.IsNumeric(drBill.Cells("Pay Now").Value) = False) Then
                     MsgBox("Please enter Pay Now Amount in proper format")
                     Exit Sub
@@ -288,7 +292,7 @@ Public Class Payments
             For Each objRow As DataGridViewRow In dgvBills.Rows
                 ' Every row with a "Pay Now" value is saved, whether it came from Apply Amount or
                 ' was typed by hand.
-                If (objRow.Cells("Pay Now").Value <> "") Then
+                If ((objRow.Cells("Pay Now").Value IsNot DBNull.Value) AndAlso (objRow.Cells("Pay Now").Value <> "")) Then
                     Dim dblOrderAmount As String = CType(objRow.Cells("Pay Now").Value, String)
                     Dim strOrderID As String = CType(objRow.Cells("POID").Value, String)
                     Dim intSupCode As String = GetSupplierCodeForName(cmbSuppliers.SelectedItem)
