@@ -375,7 +375,7 @@ Public Class NewSalePharma
         Dim dbCon As DBConn
         dbCon = New DBConn
         Dim DiscountDBValue As Double = 0
-        If Me.txtDiscount.Text <> String.Empty Then
+        If Me.txtDiscount.Text <> String.Empty AndAlso IsNumeric(txtDiscount.Text) Then
             DiscountDBValue = txtDiscount.Text
         End If
         If txtProductCode.Text = "" Then

@@ -481,7 +481,7 @@ Public Class PurchaseBill
     End Sub
     Public Function ValidateControls() As Boolean
         Dim dblExtraDiscount As Double = 0
-        If txtExtraDiscount.Text <> String.Empty Then
+        If txtExtraDiscount.Text <> String.Empty AndAlso IsNumeric(txtExtraDiscount.Text) Then
             dblExtraDiscount = CDbl(txtExtraDiscount.Text)
         End If
         If txtProductCode.Text = "" Then
