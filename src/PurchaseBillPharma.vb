@@ -529,11 +529,13 @@ Public Class PurchaseBillPharma
 
         For Each dgvr As DataGridViewRow In dgvPurchase.Rows
             If CStr(dgvr.Cells("ProductCode").Value) = txtProductCode.Text.Trim And txtProductCode.Text.Trim <> String.Empty Then
-                ' When the product code is already in the grid, only that row's Quantity grows.
-                ' The row keeps its earlier prices, batch and expiry. RowsAdded is not raised, so
-                ' the totals are not recalculated.
+                ' When the product code is already in the grid, that row's Quantity grows.
+                ' The row keeps its earlier prices, batch and expiry. Its line total is worked out
+                ' again at the row's trade price, and the totals are recalculated.
                 dgvr.Cells(GridColumns.Quantity).Value = CInt(dgvr.Cells(GridColumns.Quantity).Value) + CInt(txtQuantity.Text)
+                dgvr.Cells(GridColumns.LineTotal).Value = CDbl(dgvr.Cells(GridColumns.TradePrice).Value) * CInt(dgvr.Cells(GridColumns.Quantity).Value)
                 found = True
+                UpdateTotals()
             End If
         Next
 

@@ -141,15 +141,15 @@ Public Class PurchaseTests
                            f.btnAdd.PerformClick()
                            f.txtExtraDiscount.Text = ""
                            f.btnAdd.PerformClick()
-                           ' The same product again only adds to the quantity of its line; price, batch and total stay.
+                           ' The same product again adds to the quantity of its line at its price; batch stays, totals follow.
                            TypeAndLeave(f.txtProductCode, "1", f.txtQuantity)
                            f.txtQuantity.Text = "5"
                            f.txtBatchNo.Text = "B2"
                            f.btnAdd.PerformClick()
                            Assert.Equal({"Please enter Batch No.", "Please enter Expiry Date", "Please enter discount between 0 and 100"}, Said(d))
                            Dim line = f.dgvPurchase.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells(4).Value, r.Cells(9).Value, r.Cells(10).Value))
-                           Assert.Equal({"10 8.5 B1"}, line)
-                           Assert.Equal("8.5", f.txtTotalAmount.Text)
+                           Assert.Equal({"10 17 B1"}, line)
+                           Assert.Equal("17", f.txtTotalAmount.Text)
                            CloseForms()
                        End Using
                    End Sub)
