@@ -528,6 +528,7 @@ Public Class PurchaseRegister
                 db.FillDataSet(DS, "Data", Query)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             Finally
                 db.Close()
                 Me.Cursor = Cursors.Default
