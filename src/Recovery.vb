@@ -157,9 +157,11 @@ Public Class Recovery
             ' Each invoice is paid in full until the amount runs out, and the rest goes to the
             ' next one. Example: 150 against dues of 100 and 80 gives 100 and 50, and the rows
             ' after that are left blank.
-            If dAmount <= CDbl(dr.Cells("Due Amount").Value) Then
+            If dAmount <= 0 Then
+                dr.Cells("Recovered Amount").Value = ""
+            ElseIf dAmount <= CDbl(dr.Cells("Due Amount").Value) Then
                 dr.Cells("Recovered Amount").Value = dAmount.ToString("N2")
-                Exit For
+                dAmount = 0
             Else
                 dr.Cells("Recovered Amount").Value = dr.Cells("Due Amount").Value
                 dAmount -= CDbl(dr.Cells("Due Amount").Value)
@@ -229,7 +231,7 @@ Public Class Recovery
         For Each dr As DataGridViewRow In dgvOrders.Rows
             ' Blank cells are skipped, and each filled cell must be numeric and no more than that
             ' invoice's due amount.
-            If dr.Cells("Recovered Amount").Value <> "" And dr.Cells("Recovered Amount").Value IsNot DBNull.Value Then
+            If dr.Cells("Recovered Amount").Value IsNot DBNull.Value AndAlso dr.Cells("Recovered Amount").Value <> "" Then
                 If Not mdlGeneral.IsNumeric(dr.Cells("Recovered Amount").Value) Then
                     MsgBox("Please enter Recovered Amount in proper format")
                     Exit Sub
@@ -269,7 +271,7 @@ Public Class Recovery
             For Each dr As DataGridViewRow In dgvOrders.Rows
                 ' Only rows with a Recovered Amount are saved, whether it was filled in by hand or
                 ' by Apply Amount.
-                If dr.Cells("Recovered Amount").Value <> "" Then
+                If dr.Cells("Recovered Amount").Value IsNot DBNull.Value AndAlso dr.Cells("Recovered Amount").Value <> "" Then
 
                     Dim amount As String = dr.Cells("Recovered Amount").Value
                     Dim sale As String = dr.Cells("SaleID").Value
