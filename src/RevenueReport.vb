@@ -32,9 +32,10 @@ Public Class RevenueReport
         SQL &= "SET DATEFIRST 1 "
         ' Style 120 cut to 10 characters gives yyyy-mm-dd, so sorting by DateName as text also
         ' sorts the weeks by date.
-        SQL &= "Select left(convert(nvarchar, DATEADD(dd, -(DATEPART(dw, SaleDate)-1), SaleDate), 120),10) + ' --- ' + left(convert(nvarchar, DATEADD(dd, 7-(DATEPART(dw, SaleDate)), SaleDate), 120),10) as DateName, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit  "
-        SQL &= "From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
+        SQL &= "Select left(convert(nvarchar, DATEADD(dd, -(DATEPART(dw, SaleDate)-1), SaleDate), 120),10) + ' --- ' + left(convert(nvarchar, DATEADD(dd, 7-(DATEPART(dw, SaleDate)), SaleDate), 120),10) as DateName, SUM(S.SubTotal) As SubTotal, SUM(S.Discount) As Discount, SUM(S.TotalAmount) As TotalAmount, SUM(S.Investment) AS Investment, SUM(S.Profit) AS Profit  "
+        SQL &= "From (Select NS.SaleID, SaleDate, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
         SQL &= "Where SaleDate >= '" & CStandardDate(dtpStartDate.Value) & "' And SaleDate < '" & CStandardDate(dtpEndDate.Value.AddDays(1)) & "' "
+        SQL &= "Group By NS.SaleID, SaleDate) S "
         ' The whole label expression is repeated because GROUP BY cannot refer to the DateName
         ' alias.
         SQL &= "Group By left(convert(nvarchar, DATEADD(dd, -(DATEPART(dw, SaleDate)-1), SaleDate), 120),10) + ' --- ' + left(convert(nvarchar, DATEADD(dd, 7-(DATEPART(dw, SaleDate)), SaleDate), 120),10) "
@@ -52,9 +53,10 @@ Public Class RevenueReport
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Cursor = LoadingCursor
         Dim dsrRevenue As DSRevenue = New DSRevenue, dbc As New DBConn, SQL As String = ""
-        SQL &= "Select datename(month,SaleDate)+'-'+datename(year,SaleDate) as DateName, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit  "
-        SQL &= "From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
+        SQL &= "Select datename(month,SaleDate)+'-'+datename(year,SaleDate) as DateName, SUM(S.SubTotal) As SubTotal, SUM(S.Discount) As Discount, SUM(S.TotalAmount) As TotalAmount, SUM(S.Investment) AS Investment, SUM(S.Profit) AS Profit  "
+        SQL &= "From (Select NS.SaleID, SaleDate, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
         SQL &= "Where SaleDate >= '" & CStandardDate(dtpStartDate.Value) & "' And SaleDate < '" & CStandardDate(dtpEndDate.Value.AddDays(1)) & "' "
+        SQL &= "Group By NS.SaleID, SaleDate) S "
         ' The numeric month is grouped so ORDER BY can use it; sorting by the month name would put
         ' the months in alphabetical order.
         SQL &= "Group By datename(year,SaleDate), datepart(month,SaleDate), datename(month,SaleDate)+'-'+datename(year,SaleDate) "
@@ -72,9 +74,10 @@ Public Class RevenueReport
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Me.Cursor = LoadingCursor
         Dim dsrRevenue As DSRevenue = New DSRevenue, dbc As New DBConn, SQL As String = ""
-        SQL &= "Select datename(year,SaleDate) as DateName, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit   "
-        SQL &= "From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
+        SQL &= "Select datename(year,SaleDate) as DateName, SUM(S.SubTotal) As SubTotal, SUM(S.Discount) As Discount, SUM(S.TotalAmount) As TotalAmount, SUM(S.Investment) AS Investment, SUM(S.Profit) AS Profit   "
+        SQL &= "From (Select NS.SaleID, SaleDate, Max(NS.SubTotal) As SubTotal, Max(NS.Discount) As Discount, Max(NS.TotalAmount) As TotalAmount, SUM(NSD.Investment) AS Investment, SUM(NSD.Profit)-Max(NS.Discount) AS Profit From [Sales] NS Inner Join [SalesDetail] NSD ON NS.SaleID=NSD.SaleID "
         SQL &= "Where SaleDate >= '" & CStandardDate(dtpStartDate.Value) & "' And SaleDate < '" & CStandardDate(dtpEndDate.Value.AddDays(1)) & "' "
+        SQL &= "Group By NS.SaleID, SaleDate) S "
         SQL &= "Group By datename(year,SaleDate) "
         SQL &= "Order By DateName "
         Try
@@ -113,6 +116,7 @@ Public Class RevenueReport
             dbc.FillDataSet(dsRevenue, "Revenue", SQL)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return
         Finally
             dbc.Close()
         End Try
