@@ -358,7 +358,7 @@ Public Class PurchaseRegister
             Exit Sub
         End If
         ' OrElse keeps CDbl from running on empty text.
-        If txtPayAmount.Text = "" OrElse CDbl(txtPayAmount.Text) = 0 Then
+        If txtPayAmount.Text = "" OrElse Not IsNumeric(txtPayAmount.Text) OrElse CDbl(txtPayAmount.Text) = 0 Then
             MsgBox("Please enter paid amount")
             txtPayAmount.Focus()
             Exit Sub
@@ -430,7 +430,7 @@ Public Class PurchaseRegister
             cmbAccounts.Focus()
             Exit Sub
         End If
-        If txtReceiveRefund.Text = "" OrElse CDbl(txtReceiveRefund.Text) = 0 Then
+        If txtReceiveRefund.Text = "" OrElse Not IsNumeric(txtReceiveRefund.Text) OrElse CDbl(txtReceiveRefund.Text) = 0 Then
             MsgBox("Please enter refund amount")
             txtReceiveRefund.Focus()
             Exit Sub

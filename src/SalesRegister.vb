@@ -157,10 +157,10 @@ Public Class SalesRegister
 
             Query = "Select Replace(convert(nvarchar(20), A.SaleDate, 106), ' ', '-')+' '+convert(nvarchar, cast(A.SaleDate as datetime), 108) As SaleDate, A.SaleID, B.Name As Customer, Cast(A.TotalAmount AS Money) As TotalAmount From [Sales] A LEFT JOIN Customers B ON A.CustomerCode=B.Code"
             If txtNo.Text <> String.Empty Then
-                ' A gap of exactly 0.5 either way matches none of the three Sales lists.
-                Query = Query & " Where abs(A.PaidAmount - A.TotalAmount) < 0.5 And A.SaleID=" & CLng(txtNo.Text)
+                ' A gap of at most 0.5 either way counts as closed.
+                Query = Query & " Where abs(A.PaidAmount - A.TotalAmount) <= 0.5 And A.SaleID=" & CLng(txtNo.Text)
             Else
-                Query = Query & " Where abs(A.PaidAmount - A.TotalAmount) < 0.5 And A.SaleDate >= '" & CStandardDate(dtpFromDate.Value) & "' And A.SaleDate < '" & CStandardDate(dtpToDate.Value.AddDays(1)) & "' "
+                Query = Query & " Where abs(A.PaidAmount - A.TotalAmount) <= 0.5 And A.SaleDate >= '" & CStandardDate(dtpFromDate.Value) & "' And A.SaleDate < '" & CStandardDate(dtpToDate.Value.AddDays(1)) & "' "
                 If chkAll.Checked = False Then
                     Query = Query & " And A.CustomerCode='" & Replace(txtCustomerCode.Text, "'", "''") & "'"
                 End If
@@ -294,7 +294,7 @@ Public Class SalesRegister
         If lvOpenBill.SelectedItems.Count = 0 Then MsgBox("Please select some invoice") : Exit Sub
         If cmbAccounts.SelectedIndex = -1 Then MsgBox("Please select some account") : cmbAccounts.Focus() : Exit Sub
         ' An empty or zero amount is refused before any database work.
-        If Not (txtReceivePayment.Text <> "" AndAlso txtReceivePayment.Text <> 0) Then
+        If Not (txtReceivePayment.Text <> "" AndAlso IsNumeric(txtReceivePayment.Text) AndAlso CDbl(txtReceivePayment.Text) <> 0) Then
             MsgBox("Please enter received amount")
             txtReceivePayment.Focus()
             Exit Sub
@@ -343,7 +343,7 @@ Public Class SalesRegister
     Private Sub btnPayRefund_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayRefund.Click
         If lvReturns.SelectedItems.Count = 0 Then MsgBox("Please select some invoice") : Exit Sub
         If cmbAccountsDebit.SelectedIndex = -1 Then MsgBox("Please select some account") : cmbAccountsDebit.Focus() : Exit Sub
-        If Not (txtPayRefund.Text <> "" AndAlso txtPayRefund.Text <> 0) Then
+        If Not (txtPayRefund.Text <> "" AndAlso IsNumeric(txtPayRefund.Text) AndAlso CDbl(txtPayRefund.Text) <> 0) Then
             MsgBox("Please enter refund amount")
             txtPayRefund.Focus()
             Exit Sub
@@ -368,7 +368,7 @@ Public Class SalesRegister
                 ' The refund is also recorded against the sale return with the same SaleID.
                 oDB.ExecuteNonQuery("Update [SaleReturn] Set PaidAmount=PaidAmount+" & dblPay & " Where SaleID=" & lInvoiceID)
                 oDB.ExecuteNonQuery("Update Customers Set Balance = Balance + " & dblPay & " Where Name='" & Replace(sCustomerName, "'", "''") & "'")
-                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccounts.SelectedItem, GetSourceName(Sources.Invoice_Refund), CLng(lInvoiceID.ToString), GetSourceName(Sources.Invoice_Refund), dblPay, 0), True)
+                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccountsDebit.SelectedItem, GetSourceName(Sources.Invoice_Refund), CLng(lInvoiceID.ToString), GetSourceName(Sources.Invoice_Refund), dblPay, 0), True)
                 ' The debit account chosen on this tab goes down by the refund.
                 oDB.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" & dblPay & " Where AccountName='" + cmbAccountsDebit.SelectedItem + "'")
                 oDB.CommitTransaction()
@@ -451,6 +451,7 @@ Public Class SalesRegister
             objDB.FillDataSet(ds, "Data", strQry)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         Finally
             objDB.Close()
             Cursor = Cursors.Default
