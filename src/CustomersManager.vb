@@ -1,9 +1,12 @@
 Public Class CustomersManager
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' As in SuppliersManager: the Countries dialog may change the list, so it is refilled.
+        ' As in SuppliersManager: the Countries dialog may change the list, so it is refilled, and
+        ' the current country selection is restored after the refill.
+        Dim SelectedCountry As Object = cmbCountry.SelectedItem
         Countries.ShowDialog()
         Populatecountries()
+        If SelectedCountry IsNot Nothing Then cmbCountry.SelectedItem = SelectedCountry
     End Sub
 
     Private Sub Populatecountries()

@@ -2,10 +2,12 @@ Imports System.Data.SqlServerCe
 Public Class SuppliersManager
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' The dialog may change the country list, so the combo is refilled afterwards. Clearing
-        ' the items also drops the current country selection.
+        ' The dialog may change the country list, so the combo is refilled afterwards. The current
+        ' country selection is restored after the refill.
+        Dim SelectedCountry As Object = cmbCountry.SelectedItem
         Countries.ShowDialog()
         Populatecountries()
+        If SelectedCountry IsNot Nothing Then cmbCountry.SelectedItem = SelectedCountry
     End Sub
 
     Private Sub Populatecountries()
@@ -219,14 +221,14 @@ Public Class SuppliersManager
                 txtWebsite.Text = drTemp("Website")
                 ' An empty or null country clears the selection instead of trying to match an item
                 ' in the list.
-                If drTemp("Country") = String.Empty Or drTemp("Country") Is DBNull.Value Then
+                If drTemp("Country") Is DBNull.Value OrElse drTemp("Country") = String.Empty Then
                     cmbCountry.SelectedIndex = -1
                 Else
                     cmbCountry.SelectedItem = drTemp("Country")
                 End If
                 ' The stored balance is shown with its sign flipped, so a stored -300 appears as
                 ' 300 under Net Payables.
-                txtBalance.Text = (CDbl(drTemp("Balance")).ToString("N2") * -1)
+                txtBalance.Text = (CDbl(drTemp("Balance")) * -1).ToString("N2")
             End While
             drTemp.Close()
 
