@@ -10,7 +10,7 @@ Public Class TransferCash
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Empty text or zero stops here before any database work.
-        If txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
@@ -44,7 +44,7 @@ Public Class TransferCash
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        If txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
@@ -72,7 +72,7 @@ Public Class TransferCash
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        If txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
@@ -81,13 +81,15 @@ Public Class TransferCash
         Dim db As New DBConn
         Try
             db.Open()
-            ' No transaction is opened here, so the update and the insert run as separate
-            ' commands.
+            db.BeginTransaction()
+            ' The update and the insert run in one transaction, so a failure rolls both back.
             Dim _TransID As Long = GetNewTransactionID(db)
             db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" & _amount & " Where AccountName='PettyCash'")
             db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(_TransID, Now, "PettyCash", mdlGeneral.GetSourceName(mdlGeneral.Sources.Add_Cash_To_Petty), -1, mdlGeneral.GetSourceName(mdlGeneral.Sources.Add_Cash_To_Petty), 0, _amount), True)
+            db.CommitTransaction()
             MsgBox("Cash Added.")
         Catch ex As Exception
+            db.RollbackTransaction()
             MsgBox(ex.Message)
         Finally
             db.Close()
@@ -95,7 +97,7 @@ Public Class TransferCash
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        If txtAmount.Text = "" OrElse CDbl(txtAmount.Text) = 0 Then
+        If txtAmount.Text = "" OrElse Not IsNumeric(txtAmount.Text) OrElse CDbl(txtAmount.Text) = 0 Then
             MsgBox("Please enter amount")
             Exit Sub
         End If
@@ -104,11 +106,14 @@ Public Class TransferCash
         Dim db As New DBConn
         Try
             db.Open()
+            db.BeginTransaction()
             Dim _TransID As Long = GetNewTransactionID(db)
             db.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" & _amount & " Where AccountName='BankCash'")
             db.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(_TransID, Now, "BankCash", mdlGeneral.GetSourceName(mdlGeneral.Sources.Add_Cash_To_Bank), -1, mdlGeneral.GetSourceName(mdlGeneral.Sources.Add_Cash_To_Bank), 0, _amount), True)
+            db.CommitTransaction()
             MsgBox("Cash Added.")
         Catch ex As Exception
+            db.RollbackTransaction()
             MsgBox(ex.Message)
         Finally
             db.Close()
