@@ -398,7 +398,7 @@ Public Class cmd
 
         Dim cmd As New SqlCommand()
         cmd.CommandType = CommandType.Text
-        cmd.CommandText = "Delete From [Customers] WHERE [Name] = '" & ReplaceQuotes(Condition_Code) & "'"
+        cmd.CommandText = "UPDATE [Customers] SET [IsActive] = " & IsActive & " WHERE [Name] = '" & ReplaceQuotes(Condition_Code) & "'"
 
         Return cmd
     End Function
@@ -426,7 +426,7 @@ Public Class cmd
 
         Dim cmd As New SqlCommand()
         cmd.CommandType = CommandType.Text
-        cmd.CommandText = "Delete From [Suppliers]  WHERE [Name] = '" & ReplaceQuotes(Condition_Code) & "'"
+        cmd.CommandText = "UPDATE [Suppliers] SET [IsActive] = " & IsActive & " WHERE [Name] = '" & ReplaceQuotes(Condition_Code) & "'"
 
         Return cmd
     End Function

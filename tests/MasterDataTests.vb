@@ -289,8 +289,9 @@ Public Class MasterDataTests
                            CloseForms()
                        End Using
                    End Sub)
-            Assert.Equal("Ali Traders|Bilal Stores", Rows(db, "Select Name From Customers Order By Code"))
-            Assert.Equal("Zeta", Rows(db, "Select Name From Suppliers"))
+            ' Deleting only sets the row inactive.
+            Assert.Equal("Ali Traders True|Bilal Stores True|Chand Co False", Rows(db, "Select Name, IsActive From Customers Order By Code"))
+            Assert.Equal("Zeta True|Omega False", Rows(db, "Select Name, IsActive From Suppliers Order By Code"))
         End Using
     End Sub
 
