@@ -437,7 +437,7 @@ Module mdlGeneral
         Dim item As DevExpress.XtraEditors.Repository.RepositoryItem = Nothing
 
         For Each Entity As JellyEntityClass In EntityList
-            If Entity.ControlType = JellyEntityClass.JellyControlTypes.TextBox Or Entity.ControlType = JellyEntityClass.JellyControlTypes.TextBoxReadOnly Then
+            If Entity.ControlType = JellyEntityClass.JellyControlTypes.TextBox Or Entity.ControlType = JellyEntityClass.JellyControlTypes.TextBoxReadOnly Or Entity.ControlType = JellyEntityClass.JellyControlTypes.TextBoxUnicode Then
                 item = New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
             ElseIf Entity.ControlType = JellyEntityClass.JellyControlTypes.MemoExEdit Then
                 item = New DevExpress.XtraEditors.Repository.RepositoryItemMemoExEdit
@@ -495,6 +495,10 @@ Module mdlGeneral
                 category.Name = Entity.Category
                 Grid.Rows.Add(category)
 
+            Else
+                For Each existingCategory As DevExpress.XtraVerticalGrid.Rows.CategoryRow In Grid.Rows
+                    If existingCategory.Name = Entity.Category Then category = existingCategory
+                Next
             End If
             'Add the param child row to the corresponding category
             category.ChildRows.Add(row)
@@ -626,13 +630,13 @@ Module mdlGeneral
         'Grab details from the details grid
         If DBTableName = "Staff" Then
             Dim UserName As String = GetUserNameForStaffID(DBKeyValue)
-            If GetVerticalGridColumnValue(VGridControlDetails, "UserName") IsNot DBNull.Value And GetVerticalGridColumnValue(VGridControlDetails, "UserName") <> String.Empty Then
+            If GetVerticalGridColumnValue(VGridControlDetails, "UserName") IsNot DBNull.Value AndAlso GetVerticalGridColumnValue(VGridControlDetails, "UserName") <> String.Empty Then
                 If UserName = String.Empty And GetLoginsCount() >= AllowedNumberOfLogins Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Maximum of " & CStr(AllowedNumberOfLogins) & " logins can be created.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
                 End If
             End If
-            If Not UserName = String.Empty And UserNameExists(GetVerticalGridColumnValue(VGridControlDetails, "UserName"), DBKeyValue) Then
+            If GetVerticalGridColumnValue(VGridControlDetails, "UserName") IsNot DBNull.Value AndAlso GetVerticalGridColumnValue(VGridControlDetails, "UserName") <> String.Empty AndAlso UserNameExists(GetVerticalGridColumnValue(VGridControlDetails, "UserName"), DBKeyValue) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("This UserName is already assigned to another staff member. Please choose some other.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If
@@ -650,11 +654,11 @@ Module mdlGeneral
                 If GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.CheckBox Then
                     InsertCommand &= (Bool2Bit(CBool(row.Properties.Value))) & ","
                 ElseIf GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.DatePicker Then
-                    InsertCommand &= (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & CStandardDateTime(CDate(row.Properties.Value)) & "'") + ",")
+                    InsertCommand &= (If(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & CStandardDateTime(CDate(row.Properties.Value)) & "'") + ",")
                 ElseIf GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.TextBoxUnicode Then
-                    InsertCommand &= (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "N'" & ReplaceQuotes(row.Properties.Value.ToString) & "'") + ",")
+                    InsertCommand &= (If(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "N'" & ReplaceQuotes(row.Properties.Value.ToString) & "'") + ",")
                 ElseIf GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.PickImage Then
-                    InsertCommand &= (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "'Null'", picImageParaName) + ",")
+                    InsertCommand &= (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", picImageParaName) + ",")
                     pictureParaValue = row.Properties.Value
                 Else
                     InsertCommand &= (If(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & ReplaceQuotes(row.Properties.Value.ToString) & "'") + ",")
@@ -668,9 +672,9 @@ Module mdlGeneral
                 If GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.CheckBox Then
                     UpdateCommand &= "[" & row.Name & "] = " & (Bool2Bit(CBool(row.Properties.Value))) & ","
                 ElseIf GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.DatePicker Then
-                    UpdateCommand &= ("[" & row.Name & "] = " & (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & CStandardDateTime(CDate(row.Properties.Value)) & "'") + ","))
+                    UpdateCommand &= ("[" & row.Name & "] = " & (If(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & CStandardDateTime(CDate(row.Properties.Value)) & "'") + ","))
                 ElseIf GetEntityByName(row.Name, EntityList).ControlType = JellyEntityClass.JellyControlTypes.PickImage Then
-                    UpdateCommand &= ("[" & row.Name & "] = " & (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "'Null'", picImageParaName) + ","))
+                    UpdateCommand &= ("[" & row.Name & "] = " & (IIf(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", picImageParaName) + ","))
                     pictureParaValue = row.Properties.Value
                 Else
                     UpdateCommand &= "[" & row.Name & "] = " & (If(row.Properties.Value Is Nothing Or row.Properties.Value Is DBNull.Value, "Null", "'" & ReplaceQuotes(row.Properties.Value.ToString) & "'") + ",")
@@ -686,6 +690,7 @@ Module mdlGeneral
             If RowExists(DBTableName, DBKeyColumnName, DBKeyValue) Then DBConn.ExecuteNonQuery(UpdateCommand) Else DBConn.ExecuteNonQuery(InsertCommand)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return False
         Finally
             DBConn.Close()
         End Try
@@ -1367,7 +1372,7 @@ Module mdlGeneral
     Public Function GetRandomBarcode() As String
         Dim firstNine As String
         Dim secondNine As String
-        Dim myRand As New Random
+        Static myRand As New Random
         Dim myNum As Integer
 
         myNum = myRand.Next(1, 1000000000)
