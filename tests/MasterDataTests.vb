@@ -239,6 +239,8 @@ Public Class MasterDataTests
                            f.txtName.Text = "Omega Supplies"
                            f.btnAdd.PerformClick()
                            TypeInto(f.txtSelectSupplier, "ze")
+                           ' The countries dialog opened again keeps the loaded supplier's country.
+                           f.Button3.PerformClick()
                            f.txtDeliveryTerms.Text = "FOB"
                            f.Button2.PerformClick()
                            Assert.True(Saw(d, "Supplier Updated") > 0, String.Join("|", d.Seen))

@@ -436,6 +436,12 @@ Public Class PurchaseTests
                            p.txtAmount.Text = "60"
                            p.Button1.PerformClick()
                            Assert.Equal("1 37|3 23.00", Bills(p, "Pay Now"))
+                           ' A smaller amount applied again leaves the later bill blank.
+                           p.txtAmount.Text = "30"
+                           p.Button1.PerformClick()
+                           Assert.Equal("1 30.00|3 ", Bills(p, "Pay Now"))
+                           p.txtAmount.Text = "60"
+                           p.Button1.PerformClick()
                            p.txtRemarks.Text = "cheque 5"
                            p.Button4.PerformClick()
                            Assert.Equal({"Amount Paid."}, Said(d))

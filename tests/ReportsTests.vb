@@ -71,7 +71,7 @@ Public Class ReportsTests
         Using db As New TestDb
             AddTwoSales(db)
             AddDailyExpense(db, D1, "Stationery", 40)
-            db.Exec("Insert Into MonthlyExpenses (Month, Year, ExpenseDate, Expense, Amount) Values (3, 2024, '2024-03-01', 'Rent', 500)")
+            db.Exec("Insert Into MonthlyExpenses (Month, Year, ExpenseDate, Expense, Amount) Values (3, 2024, '2024-03-01', 'Rent', 500), (11, 2023, '2023-11-01', 'Rent', 400)")
             db.AddCustomer(1, "Bilal", 30)
             db.AddCustomer(2, "Asad")
             db.AddSupplier(1, "Zafar Pharma", -500)
@@ -91,7 +91,7 @@ Public Class ReportsTests
                            Dim yearly = Rows(OpenReport(main, main.BarButtonItem40)).Single()
                            Assert.Equal({"2024", "350"}, {CStr(yearly("Year")), CStr(CDec(yearly("TotalAmount")))})
                            Assert.Equal("Stationery", Rows(OpenReport(main, main.BarButtonItem46)).Single()("Expense"))
-                           Assert.Equal("March", Rows(OpenReport(main, main.BarButtonItem47)).Single()("Month"))
+                           Assert.Equal({"November 2023", "March 2024"}, Rows(OpenReport(main, main.BarButtonItem47)).Select(Function(x) x("Month") & " " & x("Year")).ToArray())
                            Assert.Equal({"Asad:0", "Bilal:30"}, Rows(OpenReport(main, main.BarButtonItem41)).Select(Function(x) x("Name") & ":" & CDec(x("Balance (Receivables)"))).ToArray())
                            Assert.Equal(500D, CDec(Rows(OpenReport(main, main.BarButtonItem42)).Single()("Balance (Payables)")))
                            Assert.Equal({1L, 2L}, Rows(OpenReport(main, main.BarButtonItem51)).Select(Function(x) CLng(x("TransID"))).ToArray())
@@ -137,6 +137,7 @@ Public Class ReportsTests
     Public Sub StockReportsListLowStockExpiringBatchesAndTheInventory()
         Using db As New TestDb
             AddStock(db)
+            db.Exec("Insert Into ExpiryManager (ProductCode, BatchNo, Stock, ExpiryDate) Values (2, 'B4', 20, '2020-01-05'), (2, 'B5', 20, '2019-12-20')")
             Dim file = IO.Path.Combine(db.Folder, "lowstock.xls")
             Ui.Run(Sub()
                        Using d As New Dialogs(Function(f) FillFileDialog(f, file))
@@ -155,7 +156,7 @@ Public Class ReportsTests
 
                            main.BarButtonItem44.PerformClick()
                            Dim expiry = CType(Child(Of ExpiryReport)(main).DataGridView1.DataSource, DataTable)
-                           Assert.Equal("1|B1|5|" & Date.Today.AddDays(10).ToString("dd-MMM-yyyy", Globalization.CultureInfo.InvariantCulture),
+                           Assert.Equal("2|B5|1|20-Dec-2019|2|B4|1|05-Jan-2020|1|B1|5|" & Date.Today.AddDays(10).ToString("dd-MMM-yyyy", Globalization.CultureInfo.InvariantCulture),
                                         String.Join("|", expiry.Rows.Cast(Of DataRow)().Select(Function(x) x("ProductCode") & "|" & x("BatchNo") & "|" & x("Stock (Packs)") & "|" & x("ExpiryDate"))))
 
                            main.BarButtonItem45.PerformClick()

@@ -287,7 +287,8 @@ Public Class SalesTests
             Dim sold = Date.Now.AddMinutes(-2)
             db.AddSale(2, sold, 40, 40, "2")
             db.AddSale(3, Date.Today.AddDays(-40), 60, 60, "1")
-            db.AddSale(4, Date.Now.AddMinutes(-1), 20, 20)
+            ' Paid half a unit short: still closed.
+            db.AddSale(4, Date.Now.AddMinutes(-1), 20, 19.5)
             AddLine(db, 1, 1, 101, "Loose", 8, 1, 5, "B1")
             For Each id In {1, 2, 3, 4}
                 AddLine(db, id, 2, 102, "Loose", 20, 1, 10, "")
@@ -335,7 +336,7 @@ Public Class SalesTests
             db.AddCustomer(2, "Sara Bibi", -30)
             db.AddSale(1, Date.Today, 190, 100, "1")
             db.AddSale(2, Date.Today, 100, 130, "2")
-            db.Exec("Update Accounts Set AccountValue=200 Where AccountName='PettyCash'")
+            db.Exec("Update Accounts Set AccountValue=200 Where AccountName In ('PettyCash', 'BankCash')")
             Ui.Run(Sub()
                        Using d As New Dialogs
                            Dim main = OpenMain()
@@ -353,7 +354,7 @@ Public Class SalesTests
                            r.TabControl1.TabPages.Add(r.tpReturns)
                            r.TabControl1.SelectedTab = r.tpReturns
                            r.lvReturns.Items(0).Selected = True
-                           r.cmbAccountsDebit.SelectedItem = "PettyCash"
+                           r.cmbAccountsDebit.SelectedItem = "BankCash"
                            r.txtPayRefund.Text = "20"
                            r.btnPayRefund.PerformClick()
                            r.txtPayRefund.Text = "30"
@@ -365,8 +366,8 @@ Public Class SalesTests
                    End Sub)
             Assert.Equal("150 100", Column(db, "Select PaidAmount From Sales Order By SaleID"))
             Assert.Equal("40 0", Column(db, "Select Balance From Customers Order By Code"))
-            Assert.Equal(220.0, Num(db, "Select AccountValue From Accounts Where AccountName='PettyCash'"))
-            Assert.Equal("Invoice Receipt 1 0 50 Invoice Refund 2 30 0", Column(db, "Select Source, SourceNo, DebitAmount, CreditAmount From Transactions Order By TransID"))
+            Assert.Equal("250 170", Column(db, "Select AccountValue From Accounts Where AccountName In ('PettyCash', 'BankCash') Order By AccountName Desc"))
+            Assert.Equal("PettyCash Invoice Receipt 1 0 50 BankCash Invoice Refund 2 30 0", Column(db, "Select Account, Source, SourceNo, DebitAmount, CreditAmount From Transactions Order By TransID"))
         End Using
     End Sub
 
@@ -392,6 +393,12 @@ Public Class SalesTests
                            f.txtAmount.Text = "45"
                            f.Button1.PerformClick()
                            Assert.Equal("40 5.00", String.Join(" ", f.dgvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Recovered Amount").Value)))
+                           ' A smaller amount applied again leaves the later invoice blank.
+                           f.txtAmount.Text = "30"
+                           f.Button1.PerformClick()
+                           Assert.Equal("30.00 ", String.Join(" ", f.dgvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Recovered Amount").Value)))
+                           f.txtAmount.Text = "45"
+                           f.Button1.PerformClick()
                            f.txtRemarks.Text = "cash at shop"
                            f.Button4.PerformClick()
                            Assert.Equal({"Melderex: Amount Recovered."}, d.Seen)
