@@ -493,30 +493,30 @@ Public Class JellyEntityFormSimple
         For Each CatRow As CategoryRow In VGridControlDetails.Rows
             For Each EditorRow As EditorRow In CatRow.ChildRows
                 For Each GroupRow As JellyEntityClass In EntityList
-                    If CType(EditorRow, EditorRow).Name = GroupRow.ColumnName Then
+                    If EditorRow.Name = GroupRow.ColumnName Then
                         'validate not empty
                         If GroupRow.ValidationRule = JellyEntityClass.JellyValidationRules.NotEmpty Then
                             'special case for datepicker as its value is Nothing when empty
                             If GroupRow.ControlType = JellyEntityClass.JellyControlTypes.DatePicker Then
                                 ' For dates only Nothing counts as empty. An empty string is not
                                 ' checked here.
-                                If CType(EditorRow, EditorRow).Properties.Value Is Nothing Then
+                                If EditorRow.Properties.Value Is Nothing Then
                                     ShowMessageToast("The [" & GroupRow.ColumnDisplayName & "] can't be empty.", ToastPosition.CurrentMousePosition, ToastIcon.ErrorIcon)
                                     Return False
 
                                 End If
-                            ElseIf CType(EditorRow, EditorRow).Properties.Value Is Nothing OrElse CType(EditorRow, EditorRow).Properties.Value.ToString = String.Empty Then
+                            ElseIf EditorRow.Properties.Value Is Nothing OrElse EditorRow.Properties.Value.ToString = String.Empty Then
                                 ShowMessageToast("The [" & GroupRow.ColumnDisplayName & "] can't be empty.", ToastPosition.CurrentMousePosition, ToastIcon.ErrorIcon)
                                 Return False
                             End If
 
                             'validate numeric
-                        ElseIf GroupRow.ValidationRule = JellyEntityClass.JellyValidationRules.IsNumeric And Not IsNumeric((CType(EditorRow, EditorRow).Properties.Value)) Then
+                        ElseIf GroupRow.ValidationRule = JellyEntityClass.JellyValidationRules.IsNumeric And Not IsNumeric(EditorRow.Properties.Value) Then
                             ShowMessageToast("The [" & GroupRow.ColumnDisplayName & "] should be a numeric value.", ToastPosition.CurrentMousePosition, ToastIcon.ErrorIcon)
                             Return False
 
                             'validate numeric greather than zero
-                        ElseIf GroupRow.ValidationRule = JellyEntityClass.JellyValidationRules.IsNumericGreatherThanZero And Not IsNumericGreaterThanZero((CType(EditorRow, EditorRow).Properties.Value)) Then
+                        ElseIf GroupRow.ValidationRule = JellyEntityClass.JellyValidationRules.IsNumericGreatherThanZero And Not IsNumericGreaterThanZero(EditorRow.Properties.Value) Then
                             ShowMessageToast("The [" & GroupRow.ColumnDisplayName & "] should be a numeric value greather than Zero.", ToastPosition.CurrentMousePosition, ToastIcon.ErrorIcon)
                             Return False
                         End If
@@ -671,11 +671,11 @@ Public Class JellyEntityFormSimple
             superTip.Items.Add(superToolTipItem)
             superTip.Items.AddSeparator()
             superTip.Items.AddTitle("Footer")
-            toolTipStyleController.SetSuperTip(CType(Me, Control), superTip)
+            toolTipStyleController.SetSuperTip(Me, superTip)
         Else
-            toolTipStyleController.SetToolTip(CType(Me, Control), "Text")
-            toolTipStyleController.SetTitle(CType(Me, Control), "Title")
-            toolTipStyleController.SetToolTipIconType(CType(Me, Control), ToolTipIconType.Hand)
+            toolTipStyleController.SetToolTip(Me, "Text")
+            toolTipStyleController.SetTitle(Me, "Title")
+            toolTipStyleController.SetToolTipIconType(Me, ToolTipIconType.Hand)
         End If
     End Sub
 

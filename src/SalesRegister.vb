@@ -322,7 +322,7 @@ Public Class SalesRegister
                 oDB.ExecuteNonQuery("Update [Sales] Set PaidAmount=PaidAmount+" & PayAmount & " Where SaleID=" & lInvoiceID)
                 ' The customer row is found by the display name shown in the list, not by code.
                 oDB.ExecuteNonQuery("Update Customers Set Balance = Balance - " & dblPay & " Where Name='" & Replace(sCustomerName, "'", "''") & "'")
-                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccounts.SelectedItem, GetSourceName(Sources.Invoice_Receipt), CLng(lInvoiceID.ToString), GetSourceName(Sources.Invoice_Receipt), 0, PayAmount), True)
+                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccounts.SelectedItem, GetSourceName(Sources.Invoice_Receipt), lInvoiceID, GetSourceName(Sources.Invoice_Receipt), 0, PayAmount), True)
                 ' The cash account chosen in cmbAccounts goes up by the amount received.
                 oDB.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue+" & dblPay & " Where AccountName='" + cmbAccounts.SelectedItem + "'")
                 oDB.CommitTransaction()
@@ -368,7 +368,7 @@ Public Class SalesRegister
                 ' The refund is also recorded against the sale return with the same SaleID.
                 oDB.ExecuteNonQuery("Update [SaleReturn] Set PaidAmount=PaidAmount+" & dblPay & " Where SaleID=" & lInvoiceID)
                 oDB.ExecuteNonQuery("Update Customers Set Balance = Balance + " & dblPay & " Where Name='" & Replace(sCustomerName, "'", "''") & "'")
-                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccountsDebit.SelectedItem, GetSourceName(Sources.Invoice_Refund), CLng(lInvoiceID.ToString), GetSourceName(Sources.Invoice_Refund), dblPay, 0), True)
+                oDB.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(lTransactionID, Now(), cmbAccountsDebit.SelectedItem, GetSourceName(Sources.Invoice_Refund), lInvoiceID, GetSourceName(Sources.Invoice_Refund), dblPay, 0), True)
                 ' The debit account chosen on this tab goes down by the refund.
                 oDB.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" & dblPay & " Where AccountName='" + cmbAccountsDebit.SelectedItem + "'")
                 oDB.CommitTransaction()
