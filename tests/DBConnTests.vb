@@ -49,7 +49,7 @@ Public Class DBConnTests
         Using t As New TestDb
             t.Exec("Insert Into Transactions (TransID, TransDate, Account, Source, SourceNo, Memo, DebitAmount, CreditAmount) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
                    1, "2024-03-05 14:03:07", "PettyCash", "Invoice", 7, "Invoice", 0, 120.75)
-            ' MDIMain.2.vb, View Transactions.
+            ' MDIMain.BackupReportsAndTimers.vb, View Transactions.
             Dim strQuery = ""
             strQuery &= "Select * From Transactions Where Account in ('PettyCash', 'BankCash') and (debitamount > 0 or creditamount > 0) Order By TransDate"
             Dim table = t.Fill(strQuery)
@@ -74,7 +74,7 @@ Public Class DBConnTests
             End Using
             Dim MRN = 5
 
-            ' PatientHistory.4.vb, saving and loading the patient's picture.
+            ' PatientHistory.GridsAndDocuments.vb, saving and loading the patient's picture.
             Dim DBCon = t.Open()
             DBCon.ClearParameters()
             DBCon.AddParameter("@Snap", imgByteArr)
