@@ -635,10 +635,10 @@ Module mdlGeneral
                     DevExpress.XtraEditors.XtraMessageBox.Show("Maximum of " & CStr(AllowedNumberOfLogins) & " logins can be created.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return False
                 End If
-            End If
-            If GetVerticalGridColumnValue(VGridControlDetails, "UserName") IsNot DBNull.Value AndAlso GetVerticalGridColumnValue(VGridControlDetails, "UserName") <> String.Empty AndAlso UserNameExists(GetVerticalGridColumnValue(VGridControlDetails, "UserName"), DBKeyValue) Then
-                DevExpress.XtraEditors.XtraMessageBox.Show("This UserName is already assigned to another staff member. Please choose some other.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Return False
+                If UserNameExists(GetVerticalGridColumnValue(VGridControlDetails, "UserName"), DBKeyValue) Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show("This UserName is already assigned to another staff member. Please choose some other.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return False
+                End If
             End If
         End If
         InsertCommand = "Insert Into " & DBTableName & "("
