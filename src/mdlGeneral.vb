@@ -496,9 +496,7 @@ Module mdlGeneral
                 Grid.Rows.Add(category)
 
             Else
-                For Each existingCategory As DevExpress.XtraVerticalGrid.Rows.CategoryRow In Grid.Rows
-                    If existingCategory.Name = Entity.Category Then category = existingCategory
-                Next
+                category = CType(Grid.Rows(Entity.Category), DevExpress.XtraVerticalGrid.Rows.CategoryRow)
             End If
             'Add the param child row to the corresponding category
             category.ChildRows.Add(row)
