@@ -2,6 +2,8 @@ Imports System.Data.SqlServerCe
 Public Class EmployeeManager
 
     Dim rdr As SqlCeDataReader
+    ' What the selected employee's row holds as password (a hash once saved here); an empty password box keeps it.
+    Dim StoredPassword As String = ""
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBalance.TextChanged
 
     End Sub
@@ -45,7 +47,7 @@ Public Class EmployeeManager
             MsgBox("Please enter login name")
             txtLogin.Focus()
             Return False
-        ElseIf txtPassword.Text = "" Then
+        ElseIf txtPassword.Text = "" AndAlso StoredPassword = "" Then
             MsgBox("Please enter password")
             txtPassword.Focus()
             Return False
@@ -74,7 +76,7 @@ Public Class EmployeeManager
             objdb.Open()
 
 
-            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Insert(txtEmployeeCode.Text, txtName.Text, txtLogin.Text, txtPassword.Text, IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), 0, 1, DateTime.Now), True)
+            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Insert(txtEmployeeCode.Text, txtName.Text, txtLogin.Text, IIf(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), 0, 1, DateTime.Now), True)
             ListEmployees.Items.Add(txtName.Text)
 
             MsgBox("Employee Added")
@@ -104,7 +106,7 @@ Public Class EmployeeManager
             objdb.Open()
 
 
-            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Update(ListEmployees.SelectedItem, txtName.Text, txtLogin.Text, txtPassword.Text, IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), DateTime.Now), True)
+            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Update(ListEmployees.SelectedItem, txtName.Text, txtLogin.Text, IIf(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), DateTime.Now), True)
 
             If txtName.Text <> ListEmployees.SelectedItem Then
                 Dim i As Integer = ListEmployees.SelectedIndex
@@ -130,6 +132,7 @@ Public Class EmployeeManager
         txtName.Text = ""
         txtLogin.Text = ""
         txtPassword.Text = ""
+        StoredPassword = ""
         txtSalary.Text = ""
         txtAllowance.Text = ""
         txtBalance.Text = ""
@@ -183,7 +186,8 @@ Public Class EmployeeManager
                 txtEmployeeCode.Text = rdr("EmployeeCode")
                 txtName.Text = rdr("Name")
                 txtLogin.Text = rdr("Login")
-                txtPassword.Text = rdr("Password")
+                StoredPassword = rdr("Password")
+                txtPassword.Text = ""
                 If rdr("Role").ToString.ToLower = "admin" Then
                     rdAdmin.Checked = True
                 Else

@@ -232,6 +232,22 @@ Module mdlGeneral
     End Enum
 
 
+    ''' <summary>
+    ''' The form EmployeeManager stores a password in: "salt:hash", both Base64, the hash PBKDF2 of the
+    ''' password with an 8-byte salt (41 characters). Without a salt a new random one is taken.
+    ''' </summary>
+    Public Function HashPassword(ByVal Password As String, Optional ByVal Salt As Byte() = Nothing) As String
+        If Salt Is Nothing Then
+            Salt = New Byte(7) {}
+            Using Rng As New System.Security.Cryptography.RNGCryptoServiceProvider
+                Rng.GetBytes(Salt)
+            End Using
+        End If
+        Using Kdf As New System.Security.Cryptography.Rfc2898DeriveBytes(Password, Salt, 10000)
+            Return Convert.ToBase64String(Salt) & ":" & Convert.ToBase64String(Kdf.GetBytes(20))
+        End Using
+    End Function
+
     Public Function VerifyLogin(ByVal UserName As String, ByVal Password As String)
         Dim LoginVerified As Boolean
         Dim ds As New DataSet
@@ -243,6 +259,8 @@ Module mdlGeneral
             Query = "Select Password From EmployeeManager Where Login='" & Replace(UserName, "'", "''") & "' And IsActive=1 "
             Dim DBPassword As Object = DBConn.ExecuteScalar(Query)
             If DBPassword IsNot Nothing AndAlso DBPassword.ToString.Trim <> "" Then
+                ' A row saved before passwords were hashed still holds the password itself.
+                If DBPassword.ToString.Length = 41 AndAlso DBPassword.ToString.Chars(12) = ":"c Then Password = HashPassword(Password, Convert.FromBase64String(DBPassword.ToString.Substring(0, 12)))
                 If Password = DBPassword Then
 
                     Query = "Select Role From EmployeeManager Where Login='" & Replace(UserName, "'", "''") & "' And IsActive=1 "

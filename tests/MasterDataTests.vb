@@ -300,6 +300,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub LoginsAreAddedUpdatedAndDeleted()
         Using db As New TestDb
+            Dim stored As String = Nothing
             Ui.Run(Sub()
                        Using d As New Dialogs
                            Dim main = OpenMain()
@@ -307,12 +308,15 @@ Public Class MasterDataTests
                            Dim f = Child(Of EmployeeManager)(main)
                            f.txtName.Text = "Sara Khan" : f.txtLogin.Text = "sara" : f.txtPassword.Text = "s3cret" : f.rdSalesPerson.Checked = True
                            f.btnAdd.PerformClick()
+                           stored = CStr(db.Scalar("Select Password From EmployeeManager Where Login='sara'"))
                            f.btnReset.PerformClick()
                            f.txtName.Text = "Omar Ali" : f.txtLogin.Text = "omar" : f.txtPassword.Text = "" : f.rdAdmin.Checked = True
                            f.btnAdd.PerformClick()
                            f.txtPassword.Text = "pw2"
                            f.btnAdd.PerformClick()
                            TypeInto(f.txtSelectEmployee, "sa")
+                           ' The password is not shown, and Update with the box left empty keeps it.
+                           Assert.Equal("", f.txtPassword.Text)
                            f.txtCity.Text = "Lahore"
                            f.Button2.PerformClick()
                            f.ListEmployees.SelectedItem = "Omar Ali"
@@ -322,7 +326,10 @@ Public Class MasterDataTests
                            CloseForms()
                        End Using
                    End Sub)
-            Assert.Equal({"1 Administrator admin admin Admin ", "2 Sara Khan sara s3cret SalesPerson Lahore"}, Lines(db, "Select EmployeeCode, Name, Login, Password, Role, City From EmployeeManager Order By EmployeeCode", " "))
+            Assert.Equal({"1 Administrator admin admin Admin ", "2 Sara Khan sara " & stored & " SalesPerson Lahore"}, Lines(db, "Select EmployeeCode, Name, Login, Password, Role, City From EmployeeManager Order By EmployeeCode", " "))
+            ' Stored as a salted hash, not as the password itself.
+            Assert.Equal(41, stored.Length)
+            Assert.DoesNotContain("s3cret", stored)
         End Using
     End Sub
 
