@@ -73,7 +73,7 @@ Public Class SalesRegister
             Call objDB.Open()
             dsSalesRegister.Clear()
 
-            Query = "Select Replace(convert(nvarchar(20), A.SaleDate, 106), ' ', '-')+' '+convert(nvarchar, cast(A.SaleDate as datetime), 108) As SaleDate, A.SaleID, B.Name As Customer, Cast(A.TotalAmount AS Money) As TotalAmount From SaleReturn A LEFT JOIN Customers B ON A.CustomerCode=B.Code"
+            Query = "Select Replace(convert(nvarchar(20), A.SaleDate, 106), ' ', '-')+' '+convert(nvarchar, cast(A.SaleDate as datetime), 108) As SaleDate, A.SaleID, B.Name As Customer, Cast(A.TotalAmount AS Money) As TotalAmount, Cast(A.TotalAmount-A.PaidAmount AS Money) As DueAmount From SaleReturn A LEFT JOIN Customers B ON A.CustomerCode=B.Code"
             ' An invoice number, when given, replaces the date and customer filters. Text that is
             ' not a whole number makes CLng throw, and the outer Catch shows the message.
             If txtNo.Text <> String.Empty Then
@@ -99,8 +99,9 @@ Public Class SalesRegister
                 dblDueAmountSR = dsSalesRegister.Tables("SRs").Compute("Sum(DueAmount)", "")
             Catch ex As Exception
             End Try
-            txtSRAmount.Text = dblAmountSR.ToString("N2")
-            txtSRDueAmount.Text = dblDueAmountSR.ToString("N2")
+            ' The Sale Returns tab's total boxes; the txtSR boxes stand on the Open Invoices tab.
+            TextBox1.Text = dblAmountSR.ToString("N2")
+            TextBox2.Text = dblDueAmountSR.ToString("N2")
 
             ' The three Sales queries split invoices by the gap between TotalAmount and
             ' PaidAmount, with a 0.5 tolerance. Open means more than 0.5 still due.

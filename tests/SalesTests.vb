@@ -293,7 +293,7 @@ Public Class SalesTests
             For Each id In {1, 2, 3, 4}
                 AddLine(db, id, 2, 102, "Loose", 20, 1, 10, "")
             Next
-            db.Exec("Insert Into SaleReturn (SaleID, SubTotal, Discount, TotalAmount, PaidAmount, SaleDate, CustomerCode) Values (2, 10, 0, 10, 10, @p0, '2')", TestDb.Stamp(Date.Now))
+            db.Exec("Insert Into SaleReturn (SaleID, SubTotal, Discount, TotalAmount, PaidAmount, SaleDate, CustomerCode) Values (2, 10, 0, 10, 4, @p0, '2')", TestDb.Stamp(Date.Now))
             Ui.Run(Sub()
                        Using d As New Dialogs(Function(f) FillFileDialog(f, file))
                            Dim main = OpenMain()
@@ -302,6 +302,8 @@ Public Class SalesTests
                            Assert.Equal({"1", "2 4", "2"}, {Ids(r.lvOpenBill), Ids(r.lvClosedBills), Ids(r.lvSaleReturns)})
                            Assert.Equal(sold.ToString("dd-MMM-yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture), r.lvClosedBills.Items(0).Text)
                            Assert.Equal("90.00", r.txtSRDueAmount.Text)
+                           ' The Sale Returns tab's own totals: returned 10, 6 of it not yet refunded.
+                           Assert.Equal({"10.00", "6.00"}, {r.TextBox1.Text, r.TextBox2.Text})
                            r.chkAll.Checked = False
                            r.btnShow.PerformClick()
                            r.cmbCustomer.SelectedItem = "Ali Khan"
