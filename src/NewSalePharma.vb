@@ -550,7 +550,7 @@ Public Class NewSalePharma
                 ShowMessageToast(Me, "Please enter numeric data for Quantity...", ToastPosition.ScreenCenter, ToastIcon.Information)
                 Return False
             End If
-            If CLng(row.Cells("Quantity").Value) > GetStockForProduct(row.Cells("ProductCode").Value) Then
+            If ConvertPackQuantityToLooseIfAny(row.Cells("Type").Value.ToString, row.Cells("PackQuantity").Value.ToString, CLng(row.Cells("Quantity").Value)) > GetStockForProduct(row.Cells("ProductCode").Value) Then
                 ShowMessageToast(Me, "The selected quantity for [" & row.Cells("ProductName").Value & "] exceeds its available stock.", ToastPosition.ScreenCenter, ToastIcon.Information)
                 Return False
             End If
@@ -944,9 +944,12 @@ Public Class NewSalePharma
                 dbCon.ExecuteNonQuery("Delete From Sales Where abs(TotalAmount) < 0.5 And SaleID=" & txtSaleID.Text)
                 dbCon.ExecuteNonQuery("Delete From SalesDetail Where Quantity=0 And SaleID=" & txtSaleID.Text)
 
-                If CDbl(txtPaidAmount.Text) < CDbl(txtTotalAmount.Text) Then
-                    dbCon.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(tempTxnID, Now(), "Receivables", GetSourceName(Sources.Sale_Return), CLng(txtSaleID.Text), GetSourceName(Sources.Sale_Return), CDbl(txtTotalAmount.Text) - CDbl(txtPaidAmount.Text), 0), True)
-                    dbCon.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" & CDbl(txtTotalAmount.Text) - CDbl(txtPaidAmount.Text) & " Where AccountName='Receivables'")
+                ' Receivables drop by what the customer's balance drops by: the whole return under
+                ' Update Balance (where the cash field shows the due left), else the due the refund clears.
+                Dim ReceivablesDrop As Double = IIf(rdUpdateBalance.Checked, CDbl(txtTotalAmount.Text), CDbl(txtTotalAmount.Text) - CDbl(txtPaidAmount.Text))
+                If ReceivablesDrop > 0 Then
+                    dbCon.ExecuteNonQuery(cmd.GetCommand_Transactions_Insert(tempTxnID, Now(), "Receivables", GetSourceName(Sources.Sale_Return), CLng(txtSaleID.Text), GetSourceName(Sources.Sale_Return), ReceivablesDrop, 0), True)
+                    dbCon.ExecuteNonQuery("Update Accounts Set AccountValue=AccountValue-" & ReceivablesDrop & " Where AccountName='Receivables'")
                 End If
                 ' This is checked inside the open transaction, so a refund that would leave the
                 ' paying account negative is rolled back as a whole.

@@ -124,6 +124,12 @@ Public Class SalesTests
                            AddLine(f, "101", "1")
                            Assert.Equal(1, f.dgvNewSale.Rows.Count)
                            Assert.Equal(300.0, CDbl(f.dgvNewSale.Rows(0).Cells("LineTotal").Value))
+                           ' 8 packs are 160 tablets, more than the 140 in stock: Save keeps the sale open.
+                           f.dgvNewSale.Rows(0).Cells("Quantity").Value = "8"
+                           f.txtPaidAmount.Text = "1200"
+                           f.btnSave.PerformClick()
+                           Assert.Equal(1, f.dgvNewSale.Rows.Count)
+                           f.dgvNewSale.Rows(0).Cells("Quantity").Value = "2"
                            f.txtPaidAmount.Text = "500"
                            Assert.Equal("200.00", f.txtBalance.Text)
                            f.btnSave.PerformClick()
@@ -244,7 +250,7 @@ Public Class SalesTests
             Assert.Equal("40 0", Column(db, "Select TotalAmount, PaidAmount From Sales"))
             Assert.Equal(40.0, Num(db, "Select Balance From Customers"))
             Assert.Equal(140L, db.Scalar("Select CurrentStockLoose From ProductsManager Where Code=101"))
-            Assert.Equal(0.0, Num(db, "Select AccountValue From Accounts Where AccountName='PettyCash'"))
+            Assert.Equal("0 40", Column(db, "Select AccountValue From Accounts Where AccountName In ('PettyCash', 'Receivables') Order By AccountName"))
         End Using
     End Sub
 
