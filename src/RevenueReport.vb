@@ -18,8 +18,9 @@ Public Class RevenueReport
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            ' The connection is closed even when the query fails.
+            ' The connection is closed and the cursor restored even when the query fails.
             dbc.Close()
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -47,6 +48,7 @@ Public Class RevenueReport
             MsgBox(ex.Message)
         Finally
             dbc.Close()
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -68,6 +70,7 @@ Public Class RevenueReport
             MsgBox(ex.Message)
         Finally
             dbc.Close()
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -87,6 +90,7 @@ Public Class RevenueReport
             MsgBox(ex.Message)
         Finally
             dbc.Close()
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 

@@ -101,6 +101,25 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ' Nothing in the program opens RevenueReport; its report buttons give the cursor back all the same.
+    <Fact>
+    Public Sub RevenueReportButtonsGiveTheCursorBack()
+        Using db As New TestDb
+            AddTwoSales(db)
+            Ui.Run(Sub()
+                       Using New Dialogs
+                           Dim f As New RevenueReport
+                           f.Show()
+                           For Each b In {f.Button1, f.Button2, f.Button3, f.Button4}
+                               b.PerformClick()
+                               Assert.Same(Cursors.Default, f.Cursor)
+                           Next
+                           f.Close()
+                       End Using
+                   End Sub)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ExportToExcelWritesAnXlsAndACancelledDialogWritesNothing()
         Using db As New TestDb
