@@ -76,7 +76,7 @@ Public Class EmployeeManager
             objdb.Open()
 
 
-            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Insert(txtEmployeeCode.Text, txtName.Text, txtLogin.Text, IIf(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), 0, 1, DateTime.Now), True)
+            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Insert(txtEmployeeCode.Text, txtName.Text, txtLogin.Text, If(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), 0, 1, DateTime.Now), True)
             ListEmployees.Items.Add(txtName.Text)
 
             MsgBox("Employee Added")
@@ -106,7 +106,7 @@ Public Class EmployeeManager
             objdb.Open()
 
 
-            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Update(ListEmployees.SelectedItem, txtName.Text, txtLogin.Text, IIf(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), DateTime.Now), True)
+            objdb.ExecuteNonQuery(GetCommand_EmployeeManager_Update(ListEmployees.SelectedItem, txtName.Text, txtLogin.Text, If(txtPassword.Text = "", StoredPassword, HashPassword(txtPassword.Text)), IIf(rdAdmin.Checked, "Admin", "SalesPerson"), txtPhone.Text, txtMobile.Text, txtEmail.Text, txtAddress.Text, txtCity.Text, txtCountry.Text, CDbl(txtSalary.Text), CDbl(txtAllowance.Text), DateTime.Now), True)
 
             If txtName.Text <> ListEmployees.SelectedItem Then
                 Dim i As Integer = ListEmployees.SelectedIndex
